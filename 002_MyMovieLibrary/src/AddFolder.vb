@@ -130,7 +130,7 @@ Public Class AddFolder
                 End If
                 AllFilesAfterFormat = New List(Of String)
                 For Each file0 In AllFiles
-                    For Each format In FileFormats
+                    For Each format As String In FileFormats
                         ' EndsWith here is case-sensitive, so ".AVI" does not match ".avi".
                         If file0.EndsWith(format) Then AllFilesAfterFormat.Add(file0)
                     Next
