@@ -21,7 +21,7 @@ Friend Module Ui
         Environment.SetEnvironmentVariable("HOME", Home)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Home & "/.config")
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
-        'Web.Start()
+        Web.Start()
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(
             Sub()
