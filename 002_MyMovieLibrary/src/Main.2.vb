@@ -107,8 +107,8 @@ Partial Public Class Main
     End Sub
 
     Private Sub Form1_Exit(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
-        ' Layout and backup handling run only when ExitFast is set.
-        If ExitFast = True Then
+        ' Layout and backup handling are skipped when ExitFast is set, on the fast exit to the updater.
+        If ExitFast = False Then
             'set layout settings
             If ResetLayout = False Then
                 ' The saved layout is semicolon separated: width, height, X, Y, sort column index,

@@ -102,6 +102,12 @@ Public Class Settings
         WriteToSettingsDatabase("DeafaltMedia", DeafaltMedia)
         WriteToSettingsDatabase("DoubbleclickAction", DoubbleclickAction)
 
+        'Write the filename conversions, and hand them to the main window
+        Me.Validate()
+        FilenameConversionBindingSource.EndEdit()
+        FilenameConversionTableAdapter.Update(Me.LibraryDataSet.FilenameConversion)
+        Main.FilenameConversionTableAdapter.Fill(Main.LibraryDataSet.FilenameConversion)
+
         'The update setting
         If cbAutoUpdate.Checked = True Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\MyMovieLibrary", "AutoUpdate", "1") Else My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\MyMovieLibrary", "AutoUpdate", "0")
 

@@ -181,8 +181,10 @@ Partial Public Class Main
         Dim AnyMovieFound As Boolean = False
         Dim FirstVisibleMovie As Integer = 0
         ' A DataGridView refuses to hide the row that holds the current cell, so the current cell
-        ' is cleared before any row can be made invisible.
+        ' is cleared before any row can be made invisible. Mono also refuses to hide the row at the
+        ' binding position, so that row is hidden after the position has moved to a shown one.
         dgMovieList.CurrentCell = Nothing
+        Dim HideLater As Integer = -1
         For j = 0 To dgMovieList.Rows.Count - 1
             dgMovieList.Rows(j).Selected = False
             Dim nameMatch, yearMatch, genre1Match, genre2Match, actorMatch, directorMatch, mediaMatch As Boolean
@@ -226,10 +228,12 @@ Partial Public Class Main
                     AnyMovieFound = True
                 End If
             Else
-                dgMovieList.Rows(j).Visible = False
+                If MoviesBindingSource.Position = j Then HideLater = j Else dgMovieList.Rows(j).Visible = False
             End If
         Next
         If AnyMovieFound = True Then
+            MoviesBindingSource.Position = FirstVisibleMovie
+            If HideLater >= 0 Then dgMovieList.Rows(HideLater).Visible = False
             ' SelectedRow is moved to the first visible row so delete, play and edit act on a
             ' movie the user can see.
             SelectedRow = FirstVisibleMovie
@@ -427,7 +431,8 @@ Partial Public Class Main
             Dim imageCollection2 As New List(Of String)
             ' GetFiles here lists only the top level of the Cover folder, so files in subfolders
             ' are never considered.
-            imageCollection.AddRange(My.Computer.FileSystem.GetFiles(DataPath & "\Cover"))
+            ' Separators are made backslashes, as Mono returns the file names after a "/".
+            imageCollection.AddRange(My.Computer.FileSystem.GetFiles(DataPath & "\Cover").Select(Function(f) f.Replace("/", "\")))
             Dim image As String
             For Each image In imageCollection
                 ' Everything before "\Cover\" is cut so file paths match the relative form kept in

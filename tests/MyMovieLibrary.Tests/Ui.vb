@@ -91,6 +91,7 @@ Friend Module Ui
                 IO.Directory.CreateDirectory(DataPath & "/Cover")
                 IO.File.Copy("EmptyLibrary.mdb", DataPath & "/Library.mdb")
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\MyMovieLibrary", "AutoUpdate", "0")
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\MyMovieLibrary", "DBversion", "1250")
             End Sub)
     End Sub
 
