@@ -104,7 +104,6 @@ Public Class Settings
 
         'Write the filename conversions, and hand them to the main window
         Me.Validate()
-        FilenameConversionBindingSource.EndEdit()
         FilenameConversionTableAdapter.Update(Me.LibraryDataSet.FilenameConversion)
         Main.FilenameConversionTableAdapter.Fill(Main.LibraryDataSet.FilenameConversion)
 

@@ -1,13 +1,8 @@
 Imports System.Drawing
-Imports System.Reflection
 
 ''' <summary>The start and the main window's jobs, through the program's own forms.</summary>
 <Collection("Ui")>
 Public Class MainTests
-    Private Shared Sub Raise(ByVal target As Control, ByVal handler As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
-    End Sub
-
     ''' <summary>Full, half or empty, read from the colour of a star's left and right halves.</summary>
     Private Shared Function Star(ByVal box As PictureBox) As String
         Dim bmp = CType(box.Image, Bitmap)

@@ -10,6 +10,7 @@ Imports System.Threading
 Friend Module Ui
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of String)
+    Private ReadOnly Errors As New List(Of Exception)
     Public ReadOnly Home As String = IO.Path.Combine(IO.Path.GetTempPath(), "mmltests-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly DataPath As String = Home & "/.config/MyMovieLibrary"
     Private host As Control
@@ -25,6 +26,8 @@ Friend Module Ui
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(
             Sub()
+                ' An error in the program fails the test instead of opening Mono's error dialog.
+                AddHandler Application.ThreadException, Sub(sender, e) Errors.Add(e.Exception)
                 Dim control As New Control()
                 control.CreateControl()
                 host = control
@@ -57,14 +60,27 @@ Friend Module Ui
     ''' <summary>Runs the work on the UI thread and returns its result.</summary>
     Public Function Run(Of T)(ByVal work As Func(Of T)) As T
         Start()
-        Return CType(host.Invoke(work), T)
+        Dim result As T = CType(host.Invoke(work), T)
+        If Errors.Count > 0 Then
+            Dim e As Exception = Errors(0)
+            Errors.Clear()
+            Throw New Exception("The program failed: " & e.Message, e)
+        End If
+        Return result
     End Function
     Public Sub Run(ByVal work As Action)
-        Start()
-        host.Invoke(work)
+        Run(Function()
+                work()
+                Return True
+            End Function)
     End Sub
 
     ''' <summary>Waits, with the UI thread's loop running, until the condition holds.</summary>
+    ''' <summary>Raises a control's event the way a user's action does, through its protected On... method.</summary>
+    Public Sub Raise(ByVal target As Object, ByVal handler As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
     Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
         Dim until As Date = Date.Now.AddSeconds(seconds)
         Do Until Run(condition)
@@ -105,13 +121,13 @@ Friend Module Ui
     End Function
 
     ''' <summary>Adds a movie through the program's own table adapter and shows it in the list.</summary>
-    Public Sub AddMovie(ByVal name As String, ByVal year As String, ByVal genre As String, ByVal rating As String, Optional ByVal filepath As String = "", Optional ByVal cover As String = "")
+    Public Sub AddMovie(ByVal name As String, ByVal year As String, ByVal genre As String, ByVal rating As String, Optional ByVal filepath As String = "", Optional ByVal cover As String = "", Optional ByVal imdb As String = "tt0000001")
         Run(Sub()
                 Dim main = Forms.Main
                 Dim row = main.LibraryDataSet.Movies.NewMoviesRow()
                 row.Name = name : row.Release_Year = year : row.Genre = genre : row.Rating = rating
                 row.Actors = "Ann Actor" : row.Director = "Dan Director" : row.Media = "DVD" : row.Filepath = filepath
-                row.Cover = cover : row.IMDB_ID = "tt0000001" : row.Plot = "A plot."
+                row.Cover = cover : row.IMDB_ID = imdb : row.Plot = "A plot."
                 main.LibraryDataSet.Movies.Rows.Add(row)
                 main.MoviesTableAdapter.Update(row)
                 main.MoviesTableAdapter.Fill(main.LibraryDataSet.Movies)
