@@ -323,7 +323,7 @@ Public Class UpdateForm
             lbStatus.Text = "Update successfully completed!"
             Application.DoEvents()
             Threading.Thread.Sleep(2000)
-            Process.Start(My.Computer.FileSystem.CurrentDirectory & "\My Movie Library.exe")
+            Process.Start(IO.Path.Combine(My.Computer.FileSystem.CurrentDirectory, "My Movie Library.exe"))
             Me.Close()
         Else
             lbStatus.Text = "Update failed!"

@@ -96,7 +96,7 @@ Public Class Startup
     Private Sub BackgroundWorker1_done(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Me.Close()
         If Restart Then
-            System.Diagnostics.Process.Start(My.Computer.FileSystem.CurrentDirectory() + "\My Movie Library.exe")
+            System.Diagnostics.Process.Start(IO.Path.Combine(My.Computer.FileSystem.CurrentDirectory(), "My Movie Library.exe"))
         End If
     End Sub
 
@@ -121,12 +121,12 @@ Public Class Startup
         End If
         If count = 3 Then
             Main.ExitFast = True
-            System.Diagnostics.Process.Start(My.Computer.FileSystem.CurrentDirectory + "\Update.exe")
+            System.Diagnostics.Process.Start(IO.Path.Combine(My.Computer.FileSystem.CurrentDirectory, "Update.exe"))
 
             Application.Exit()
         ElseIf count2 = 3 Then
             Main.ExitFast = True
-            System.Diagnostics.Process.Start(My.Computer.FileSystem.CurrentDirectory + "\Update2.exe")
+            System.Diagnostics.Process.Start(IO.Path.Combine(My.Computer.FileSystem.CurrentDirectory, "Update2.exe"))
 
             Application.Exit()
         Else

@@ -35,7 +35,10 @@ Friend Module Ui
                 AddHandler timer.Tick, AddressOf AnswerMessageBoxes
                 timer.Start()
                 ready.Set()
-                Application.Run()
+                ' The program's own Application.Exit (on the way to the updater) ends a loop; a new one starts.
+                Do
+                    Application.Run()
+                Loop
             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
