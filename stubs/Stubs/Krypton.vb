@@ -279,7 +279,7 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         ''' <summary>A plain button that stands for this spec in its header or form.</summary>
         Friend Function MakeButton() As Button
-            Dim b As New Button() With {.Text = If(String.IsNullOrEmpty(Text), If(Image Is Nothing, "?", ""), Text),
+            Dim b As New Button() With {.Text = If(String.IsNullOrEmpty(Text), "?", Text),
                                         .Image = Image, .AutoSize = True, .FlatStyle = FlatStyle.Flat, .Height = 20, .Tag = Me}
             AddHandler b.Click, Sub() PerformClick(b)
             Return b
@@ -464,6 +464,13 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Sub New()
             StateCommon = New PaletteValues(Me, True)
         End Sub
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            ' Mono stacks the child windows in the order they were made; restacked, the first is on top.
+            For Each c In Controls.Cast(Of Control).Reverse().ToList()
+                c.BringToFront()
+            Next
+        End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
@@ -520,7 +527,8 @@ Namespace ComponentFactory.Krypton.Toolkit
         Private ReadOnly secondary As New Label() With {.Dock = DockStyle.Bottom, .Height = 20, .TextAlign = ContentAlignment.MiddleLeft}
         Private ReadOnly buttons As New FlowLayoutPanel() With {.Dock = DockStyle.Right, .AutoSize = True, .WrapContents = False, .FlowDirection = FlowDirection.RightToLeft}
         Private _collapsed As Boolean
-        Public ReadOnly Property Panel As New KryptonPanel() With {.Dock = DockStyle.Fill}
+        Private initializing As Boolean
+        Public ReadOnly Property Panel As New KryptonPanel()
         Public ReadOnly Property StateCommon As PaletteValues
         Public ReadOnly Property ValuesPrimary As HeaderValues
         Public ReadOnly Property ValuesSecondary As HeaderValues
@@ -545,6 +553,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
             Set(ByVal value As Boolean)
                 secondary.Visible = value
+                PerformLayout()
             End Set
         End Property
 
@@ -555,15 +564,37 @@ Namespace ComponentFactory.Krypton.Toolkit
             Set(ByVal value As Boolean)
                 _collapsed = value
                 Panel.Visible = Not value
-                secondary.Visible = secondary.Visible AndAlso Not value
             End Set
         End Property
 
+        ''' <summary>The panel fills what the headings leave.</summary>
+        Private Sub LayoutPanel()
+            Dim top As Integer = primary.Height
+            Dim bottom As Integer = If(secondary.Visible, secondary.Height, 0)
+            Panel.Bounds = New Rectangle(0, top, ClientSize.Width, Math.Max(0, ClientSize.Height - top - bottom))
+        End Sub
+
+        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            If Not initializing Then LayoutPanel()
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            initializing = True
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            initializing = False
             For Each spec In ButtonSpecs
                 buttons.Controls.Add(spec.MakeButton())
+            Next
+            ' The designer placed the panel's controls for its final size, so their anchors count from it.
+            Dim anchored = Panel.Controls.Cast(Of Control).Where(Function(c) c.Dock = DockStyle.None).ToDictionary(Function(c) c, Function(c) c.Anchor)
+            For Each c In anchored.Keys
+                c.Anchor = AnchorStyles.Top Or AnchorStyles.Left
+            Next
+            LayoutPanel()
+            For Each c In anchored.Keys
+                c.Anchor = anchored(c)
             Next
         End Sub
     End Class

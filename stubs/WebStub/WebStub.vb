@@ -44,7 +44,7 @@ Module WebStub
                 If header.StartsWith("Host:", StringComparison.OrdinalIgnoreCase) Then host = header.Substring(5).Trim()
                 header = reader.ReadLine()
             Loop
-            If requestLine Is Nothing Then Exit Sub
+            If requestLine Is Nothing OrElse requestLine.Split(" "c).Length < 2 Then Exit Sub
             Dim target As String = requestLine.Split(" "c)(1)
             Dim url As New Uri(If(target.StartsWith("/"), "http://" & host & target, target))
             Dim status As String = "200 OK", type As String = "text/html; charset=utf-8"
