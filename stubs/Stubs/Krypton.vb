@@ -528,6 +528,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         Private ReadOnly buttons As New FlowLayoutPanel() With {.Dock = DockStyle.Right, .AutoSize = True, .WrapContents = False, .FlowDirection = FlowDirection.RightToLeft}
         Private _collapsed As Boolean
         Private initializing As Boolean
+        Private anchors As Dictionary(Of Control, AnchorStyles)
         Public ReadOnly Property Panel As New KryptonPanel()
         Public ReadOnly Property StateCommon As PaletteValues
         Public ReadOnly Property ValuesPrimary As HeaderValues
@@ -587,15 +588,26 @@ Namespace ComponentFactory.Krypton.Toolkit
             For Each spec In ButtonSpecs
                 buttons.Controls.Add(spec.MakeButton())
             Next
-            ' The designer placed the panel's controls for its final size, so their anchors count from it.
-            Dim anchored = Panel.Controls.Cast(Of Control).Where(Function(c) c.Dock = DockStyle.None).ToDictionary(Function(c) c, Function(c) c.Anchor)
-            For Each c In anchored.Keys
+            ' The designer placed the panel's controls for the window as first shown, so they keep
+            ' those places until it is, and their anchors count from there.
+            anchors = Panel.Controls.Cast(Of Control).Where(Function(c) c.Dock = DockStyle.None).ToDictionary(Function(c) c, Function(c) c.Anchor)
+            For Each c In anchors.Keys
                 c.Anchor = AnchorStyles.Top Or AnchorStyles.Left
             Next
             LayoutPanel()
-            For Each c In anchored.Keys
-                c.Anchor = anchored(c)
+        End Sub
+
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            Dim form As Form = FindForm()
+            If anchors IsNot Nothing AndAlso form IsNot Nothing Then AddHandler form.Shown, AddressOf RestoreAnchors
+        End Sub
+
+        Private Sub RestoreAnchors(ByVal sender As Object, ByVal e As EventArgs)
+            For Each c In anchors.Keys
+                c.Anchor = anchors(c)
             Next
+            anchors = Nothing
         End Sub
     End Class
 
