@@ -1,8 +1,6 @@
 ' Stand-in for the Jet (Access) OleDb engine, a Windows DLL that can't be had here. It declares
 ' OleDb at the global level, so the program's OleDb.X names bind here, and hands every call on to
 ' SQLite through Mono.Data.Sqlite: Library.mdb and EmptyLibrary.mdb are SQLite files.
-Imports System.Data
-Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 

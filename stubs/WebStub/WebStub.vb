@@ -8,9 +8,7 @@
 ' Anything else answers 404. Usage: WebStub.exe [port] [releases folder]
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Text
 Imports System.Text.RegularExpressions
-Imports System.Threading
 
 Module WebStub
     Private ReadOnly Q As Char = Chr(34)

@@ -1,5 +1,3 @@
-Imports System.Drawing
-
 ''' <summary>The start and the main window's jobs, through the program's own forms.</summary>
 <Collection("Ui")>
 Public Class MainTests
