@@ -66,7 +66,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Private ReadOnly children As New Dictionary(Of String, PaletteValues)
         Private _color1 As Color
         Private _font As Font
-        Public Property Color2 As Color
         Public Property Image As Image
         Public Property ImageStyle As PaletteImageStyle
         Public Property ColorStyle As PaletteColorStyle
@@ -144,7 +143,6 @@ Namespace ComponentFactory.Krypton.Toolkit
     ''' <summary>The Values of a button, label or check box: Text is the control's text.</summary>
     Public Class ContentValues
         Private ReadOnly owner As Control
-        Public Property ExtraText As String
         Public Sub New(ByVal owner As Control)
             Me.owner = owner
         End Sub
@@ -154,17 +152,6 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
             Set(ByVal value As String)
                 owner.Text = value
-            End Set
-        End Property
-        Public Property Image As Image
-            Get
-                If TypeOf owner Is ButtonBase Then Return CType(owner, ButtonBase).Image
-                If TypeOf owner Is Label Then Return CType(owner, Label).Image
-                Return Nothing
-            End Get
-            Set(ByVal value As Image)
-                If TypeOf owner Is ButtonBase Then CType(owner, ButtonBase).Image = value
-                If TypeOf owner Is Label Then CType(owner, Label).Image = value
             End Set
         End Property
     End Class
@@ -209,24 +196,17 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Class KryptonContextMenuItem
         Inherits KryptonContextMenuItemBase
         Public Property Text As String
-        Public Property Image As Image
         Public Property KryptonCommand As KryptonCommand
-        Public Event Click As EventHandler
         Friend Overrides Sub AddTo(ByVal target As ToolStripItemCollection)
-            target.Add(New ToolStripMenuItem(Text, Image, Sub() PerformClick()))
-        End Sub
-        Public Sub PerformClick()
-            RaiseEvent Click(Me, EventArgs.Empty)
-            If KryptonCommand IsNot Nothing Then KryptonCommand.PerformExecute()
+            target.Add(New ToolStripMenuItem(Text, Nothing, Sub() If KryptonCommand IsNot Nothing Then KryptonCommand.PerformExecute()))
         End Sub
     End Class
 
     Public Class KryptonContextMenuHeading
         Inherits KryptonContextMenuItemBase
-        Public Property Text As String
         Public Property ExtraText As String
         Friend Overrides Sub AddTo(ByVal target As ToolStripItemCollection)
-            target.Add(New ToolStripLabel(Text))
+            If Not String.IsNullOrEmpty(ExtraText) Then target.Add(New ToolStripLabel(ExtraText))
         End Sub
     End Class
 
@@ -271,8 +251,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Property Text As String
         Public Property Image As Image
         Public Property UniqueName As String
-        Public Property ExtraText As String
-        Public Property Tag As Object
         Public Property KryptonContextMenu As KryptonContextMenu
         Public Property ContextMenuStrip As ContextMenuStrip
         Public Event Click As EventHandler
@@ -325,7 +303,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Inherits Button
         Public ReadOnly Property StateCommon As PaletteValues
         Public ReadOnly Property Values As ContentValues
-        Public Property StylePreset As Object
         Public Sub New()
             StateCommon = New PaletteValues(Me, True)
             Values = New ContentValues(Me)
@@ -502,7 +479,6 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Class HeaderValues
         Private ReadOnly header As Label
         Public Property Image As Image
-        Public Property Description As String
         Public Sub New(ByVal header As Label)
             Me.header = header
         End Sub

@@ -37,12 +37,6 @@ Namespace OleDb
             End Set
         End Property
 
-        Public ReadOnly Property State As ConnectionState
-            Get
-                Return Inner.State
-            End Get
-        End Property
-
         Public Sub Open()
             Wrap(Sub() Inner.Open())
         End Sub
