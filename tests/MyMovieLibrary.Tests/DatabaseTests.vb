@@ -35,15 +35,7 @@ Public Class DatabaseTests
                 main.ReadFromSettingsDatabase("BackupDir", "")
                 main.WriteToSettingsDatabase("BackupDir", "/backups")
             End Sub)
-        Dim settings As New Dictionary(Of String, String)
-        Dim conn As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataPath.Replace("/", "\") & "\Library.mdb;")
-        conn.Open()
-        Dim reader = New OleDb.OleDbCommand("SELECT * from Settings", conn).ExecuteReader()
-        Do While reader.Read
-            settings(reader(1)) = reader(2)
-        Loop
-        conn.Close()
-        Assert.Equal("/backups", settings("BackupDir"))
-        Assert.Equal("1250", settings("DBversion"))
+        Assert.Equal("/backups", Setting("BackupDir"))
+        Assert.Equal("1250", Setting("DBversion"))
     End Sub
 End Class

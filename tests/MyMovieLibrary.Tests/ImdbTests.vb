@@ -134,7 +134,6 @@ Public Class CoverAndUpdateTests
                 Dim chooser = Forms.ImdbManualCover
                 Assert.Equal(3, chooser.FlowCovers.Controls.Count)
                 Assert.False(add.PanelProgress.Visible)
-                chooser.FlowCovers.Controls(2).GetType()
                 Raise(chooser.FlowCovers.Controls(2), "OnClick", EventArgs.Empty)
                 Assert.Equal({"\Cover\tt0100004.jpg", "False"}, {add.CoverPath, CStr(add.NoCover)})
                 Assert.False(chooser.Visible)

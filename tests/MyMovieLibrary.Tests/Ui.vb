@@ -112,6 +112,19 @@ Friend Module Ui
             End Sub)
     End Sub
 
+    ''' <summary>A setting as the updater reads it: its Jet connection string and SELECT * from Settings.</summary>
+    Public Function Setting(ByVal name As String) As String
+        Dim conn As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataPath.Replace("/", "\") & "\Library.mdb;")
+        conn.Open()
+        Dim reader = New OleDb.OleDbCommand("SELECT * from Settings", conn).ExecuteReader()
+        Dim value As String = Nothing
+        Do While reader.Read()
+            If reader(1) = name Then value = reader(2)
+        Loop
+        conn.Close()
+        Return value
+    End Function
+
     ''' <summary>A new empty library shown in the main window.</summary>
     Public Function ShowMain() As My_Movie_Library.Main
         NewLibrary()

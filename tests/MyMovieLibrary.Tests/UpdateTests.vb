@@ -23,18 +23,6 @@ Public Class UpdateTests
         End Using
     End Sub
 
-    Private Shared Function Setting(ByVal name As String) As String
-        Dim conn As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataPath & "/Library.mdb")
-        conn.Open()
-        Dim reader = New OleDb.OleDbCommand("SELECT * FROM Settings", conn).ExecuteReader()
-        Dim value As String = Nothing
-        Do While reader.Read()
-            If reader(1) = name Then value = reader(2)
-        Loop
-        conn.Close()
-        Return value
-    End Function
-
     Private Shared Function ProgramRestarted() As Boolean
         Dim pgrep = Process.Start("pgrep", "-f ""net48/My Movie Library.exe""")
         pgrep.WaitForExit()
