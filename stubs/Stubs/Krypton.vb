@@ -391,6 +391,10 @@ Namespace ComponentFactory.Krypton.Toolkit
             AutoSize = True
             BackColor = Color.Transparent
         End Sub
+        ''' <summary>The text stays on one line up to MaximumSize, and only wraps past it.</summary>
+        Public Overrides Function GetPreferredSize(ByVal proposedSize As Size) As Size
+            Return MyBase.GetPreferredSize(New Size(If(MaximumSize.Width > 0, MaximumSize.Width, Integer.MaxValue), 0))
+        End Function
     End Class
 
     Public Class KryptonCheckBox
@@ -459,6 +463,8 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public ReadOnly Property StateCommon As PaletteValues
         Public Sub New()
             StateCommon = New PaletteValues(Me, True)
+            ' A selected row keeps the normal text colour on the skin's selection colour.
+            DefaultCellStyle.SelectionForeColor = DefaultCellStyle.ForeColor
         End Sub
     End Class
 

@@ -20,6 +20,8 @@ Friend Module Ui
         Environment.SetEnvironmentVariable("HOME", Home)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Home & "/.config")
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        ' The forms' Windows font, as stubs/run sets it.
+        Environment.SetEnvironmentVariable("FONTCONFIG_FILE", IO.Path.GetFullPath("fonts.conf"))
         Web.Start()
         Dim ready As New ManualResetEvent(False)
         Dim t As New Thread(
