@@ -186,13 +186,13 @@ Public Class AddFolder
                             ' 1999".
                             RefinedFilenames(k) = Filenames(k).Remove(Filenames(k).LastIndexOf("."))
                             For l = 1 To FileNameConvBefore.Count
-                                RefinedFilenames(k) = RefinedFilenames(k).Replace(SearchForStrings(l), ReplaceWithStrings(l))
+                                If SearchForStrings(l) <> "" Then RefinedFilenames(k) = RefinedFilenames(k).Replace(SearchForStrings(l), ReplaceWithStrings(l))
                             Next
                         Next
                         For k = 1 To NewFilesCount
                             ' The values follow the column order: checked, file name, refined
                             ' name, status, button text, empty IMDb id, full path.
-                            dgFilelist.Rows.Add(New String() {True, Filenames(k), RefinedFilenames(k), "Click Search", "Search IMDB manually...", "", FilesPaths(k)})
+                            dgFilelist.Rows.Add(New Object() {True, Filenames(k), RefinedFilenames(k), "Click Search", "Search IMDB manually...", "", FilesPaths(k)})
                         Next
                         ' Every row is rechecked, not only the new ones. A file found in the
                         ' library is never also marked excluded, because the exclusion list is

@@ -102,8 +102,13 @@ Public Class Settings
         WriteToSettingsDatabase("DeafaltMedia", DeafaltMedia)
         WriteToSettingsDatabase("DoubbleclickAction", DoubbleclickAction)
 
-        'Write the filename conversions, and hand them to the main window
-        Me.Validate()
+        'Write the filename conversions as typed into the grid, less its empty rows, and hand them to
+        'the main window
+        dgFilename.EndEdit()
+        FilenameConversionBindingSource.EndEdit()
+        For Each row In Me.LibraryDataSet.FilenameConversion.Select("ISNULL([Before], '') = '' AND ISNULL([After], '') = ''")
+            row.Delete()
+        Next
         FilenameConversionTableAdapter.Update(Me.LibraryDataSet.FilenameConversion)
         Main.FilenameConversionTableAdapter.Fill(Main.LibraryDataSet.FilenameConversion)
 
@@ -244,7 +249,7 @@ Public Class Settings
         If (result = DialogResult.Yes) Then
             For i = dgFilename.Rows.Count - 1 To 0 Step -1
                 ' Only the row of the first selected cell is removed.
-                If dgFilename.SelectedCells(0).RowIndex = i Then dgFilename.Rows.RemoveAt(i)
+                If dgFilename.SelectedCells(0).RowIndex = i Then FilenameConversionBindingSource.RemoveAt(i)
             Next
         End If
     End Sub

@@ -6,15 +6,15 @@ Public Class UpdateMovies
         Me.GroupWhatToChange.StateCommon.Back.Color1 = Main.SkinInactive1Color
 
         For count = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
-            ' The array is all strings, so the tick cell starts as "True" and the ID cell as text.
+            ' The tick cell starts as a Boolean, so it is drawn ticked.
             ' The name cell shows column 1 with column 2 in brackets.
-            Me.dgListOfMovies.Rows.Add(New String() {True, Main.LibraryDataSet.Movies.Rows(count).Item(0), Main.LibraryDataSet.Movies.Rows(count).Item(1) & " (" & Main.LibraryDataSet.Movies.Rows(count).Item(2) & ")"})
+            Me.dgListOfMovies.Rows.Add(New Object() {True, Main.LibraryDataSet.Movies.Rows(count).Item(0), Main.LibraryDataSet.Movies.Rows(count).Item(1) & " (" & Main.LibraryDataSet.Movies.Rows(count).Item(2) & ")"})
         Next
         For count = 1 To Main.LibraryDataSet.Movies.Columns.Count - 1
             ' Field grid rows start at data column 1, so grid row n maps to data column n + 1.
             ' This offset is why row(count + 1), row 13 → column 14 and row 9 → column 10 line up
             ' below.
-            Me.dgFieldsToUpdate.Rows.Add(New String() {True, Main.LibraryDataSet.Movies.Columns(count).ColumnName, "", "1"})
+            Me.dgFieldsToUpdate.Rows.Add(New Object() {True, Main.LibraryDataSet.Movies.Columns(count).ColumnName, "", "1"})
         Next
     End Sub
 
@@ -47,8 +47,7 @@ Public Class UpdateMovies
         If result = DialogResult.Yes Then
             Dim countMovies As Integer = 0
             For countRows = 0 To Me.dgListOfMovies.Rows.Count - 1
-                ' A tick cell holds "True" from Load or a Boolean once clicked. The loose
-                ' comparison accepts both.
+                ' A tick cell holds a Boolean, from Load or from a click.
                 If Me.dgListOfMovies.Rows(countRows).Cells(0).Value = True Then
                     countMovies = countMovies + 1
                 End If

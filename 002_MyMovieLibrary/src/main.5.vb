@@ -182,7 +182,9 @@ Partial Public Class Main
         Dim FirstVisibleMovie As Integer = 0
         ' A DataGridView refuses to hide the row that holds the current cell, so the current cell
         ' is cleared before any row can be made invisible. Mono also refuses to hide the row at the
-        ' binding position, so that row is hidden after the position has moved to a shown one.
+        ' binding position, so that row is hidden after the position has moved to a shown one, or,
+        ' when no movie matches, by a filter that no row passes, lifted again here.
+        If MoviesBindingSource.Filter <> "" Then MoviesBindingSource.RemoveFilter()
         dgMovieList.CurrentCell = Nothing
         Dim HideLater As Integer = -1
         For j = 0 To dgMovieList.Rows.Count - 1
@@ -240,6 +242,8 @@ Partial Public Class Main
             dgMovieList.Rows(FirstVisibleMovie).Selected = True
             Dim ID As Integer = dgMovieList.Rows(FirstVisibleMovie).Cells(0).Value
             ShowDetailedValues(ID)
+        ElseIf HideLater >= 0 Then
+            MoviesBindingSource.Filter = "false"
         End If
 
     End Sub

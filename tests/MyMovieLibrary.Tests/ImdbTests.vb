@@ -83,21 +83,86 @@ Public Class AddFolderTests
         Assert.True(IO.File.Exists(DataPath & "/Cover/tt0100005.jpg"))
     End Sub
 
-    <Fact>
-    Public Sub FilenameConversionSavedInSettingsRefinesNames()
-        Dim main = ShowMain()
+    Private Shared Function MovieFolder(ByVal ParamArray files As String()) As String
         Dim folder As String = Home & "/movies" & Guid.NewGuid().ToString("N")
         IO.Directory.CreateDirectory(folder)
-        IO.File.WriteAllText(folder & "/Copper.Sky.DVDRip.avi", "")
+        For Each file In files
+            IO.File.WriteAllText(folder & "/" & file, "")
+        Next
+        Return folder
+    End Function
+
+    Private Shared Function Conversions(ByVal main As Main) As String()
+        main.FilenameConversionTableAdapter.Fill(main.LibraryDataSet.FilenameConversion)
+        Return main.LibraryDataSet.FilenameConversion.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(1) & "|" & r(2))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub NewFilesAreTickedAndRemoveUncheckedDropsTheUntickedOnes()
+        Dim main = ShowMain()
+        Dim folder = MovieFolder("a.avi", "b.avi", "c.avi")
+        Run(Sub()
+                main.ReadFromSettingsDatabase("MovieFolders", folder)
+                Dim add = Forms.AddFolder
+                add.Show()
+                Assert.All(add.dgFilelist.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal(CObj(True), r.Cells(0).FormattedValue))
+                RowOf(add, "b.avi").Cells(0).Value = False
+                Answers.Enqueue("Yes")
+                add.btnRemoveUnchecked.PerformExecute()
+                Assert.Equal({"a.avi", "c.avi"}, add.dgFilelist.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).OrderBy(Function(n) n).ToArray())
+                add.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConversionTypedIntoSettingsIsSavedOnceAndRefinesNames()
+        Dim main = ShowMain()
+        Dim folder = MovieFolder("Copper.Sky.2016.DVDRip.avi")
         Run(Sub()
                 Dim settings = Forms.Settings
                 settings.Show()
-                ' Added to the table behind the grid, as a row typed into the grid is.
-                settings.LibraryDataSet.FilenameConversion.Rows.Add(Nothing, "DVDRip", "")
+                settings.lbSettingsMenu.SelectedIndex = 2
+                settings.KryptonButton5.PerformClick()
+                Dim grid = settings.dgFilename
+                grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells(0)
+                grid.BeginEdit(True)
+                grid.EditingControl.Text = "DVDRip"
                 settings.btnAddMovie.PerformClick()
+                ' Opened and saved again untouched, it adds no row.
+                Forms.Settings.Show()
+                Forms.Settings.lbSettingsMenu.SelectedIndex = 2
+                Forms.Settings.btnAddMovie.PerformClick()
+                Assert.Equal({"DVDRip|"}, Conversions(main))
+                main.ReadFromSettingsDatabase("MovieFolders", folder)
+                Dim add = Forms.AddFolder
+                add.Show()
+                Assert.Equal("Copper Sky 2016 ", add.dgFilelist.Rows(0).Cells(2).Value)
+                add.btnSearch.PerformClick()
+                Assert.Equal("Copper Sky (2016)", add.dgFilelist.Rows(0).Cells(3).Value)
+                add.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConversionRemovedInSettingsIsDeletedAndAnEmptyBeforeChangesNothing()
+        Dim main = ShowMain()
+        Dim folder = MovieFolder("Copper.Sky.avi")
+        Run(Sub()
+                main.LibraryDataSet.FilenameConversion.Rows.Add(Nothing, "Sky", "Lake")
+                main.LibraryDataSet.FilenameConversion.Rows.Add(Nothing, DBNull.Value, "x")
+                main.FilenameConversionTableAdapter.Update(main.LibraryDataSet.FilenameConversion)
+                Dim settings = Forms.Settings
+                settings.Show()
+                settings.lbSettingsMenu.SelectedIndex = 2
+                settings.dgFilename.CurrentCell = settings.dgFilename.Rows(0).Cells(0)
+                Answers.Enqueue("Yes")
+                settings.KryptonButton4.PerformClick()
+                settings.btnAddMovie.PerformClick()
+                Assert.Equal({"|x"}, Conversions(main))
                 main.ReadFromSettingsDatabase("MovieFolders", folder)
                 Forms.AddFolder.Show()
-                Assert.Equal("Copper Sky ", Forms.AddFolder.dgFilelist.Rows(0).Cells(2).Value)
+                Assert.Equal("Copper Sky", Forms.AddFolder.dgFilelist.Rows(0).Cells(2).Value)
+                Forms.AddFolder.Close()
             End Sub)
     End Sub
 End Class
@@ -112,6 +177,7 @@ Public Class CoverAndUpdateTests
         Run(Sub()
                 Dim update = Forms.UpdateMovies
                 update.Show()
+                Assert.All(update.dgListOfMovies.Rows.Cast(Of DataGridViewRow).Concat(update.dgFieldsToUpdate.Rows.Cast(Of DataGridViewRow)), Sub(r) Assert.Equal(CObj(True), r.Cells(0).FormattedValue))
                 update.dgFieldsToUpdate.Rows(2).Cells(0).Value = False
                 Answers.Enqueue("Yes")
                 update.btnGetInfo.PerformClick()
@@ -119,6 +185,30 @@ Public Class CoverAndUpdateTests
                 Assert.Equal({"Midnight Express Line", "2011", "None", "8,1", "Rhea Calloway", "104", "\Cover\tt0100003.jpg"},
                              {rows("tt0100003")("Name"), rows("tt0100003")("Release Year"), rows("tt0100003")("Genre"), rows("tt0100003")("Rating"), rows("tt0100003")("Director"), CStr(rows("tt0100003")("Duration")), rows("tt0100003")("Cover")})
                 Assert.Equal("No id", rows("")("Name"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateAndSaveNewValuesChangeOnlyTheTickedMovieAndField()
+        Dim main = ShowMain()
+        AddMovie("Wrong name", "1900", "None", "1", imdb:="tt0100003")
+        AddMovie("Other", "1900", "None", "1", imdb:="tt0100004")
+        Run(Sub()
+                Dim update = Forms.UpdateMovies
+                update.Show()
+                update.ButtonSpecHeaderGroup2.PerformClick(update)
+                update.ButtonSpecHeaderGroup4.PerformClick(update)
+                update.dgListOfMovies.Rows(0).Cells(0).Value = True
+                update.dgFieldsToUpdate.Rows(4).Cells(0).Value = True
+                Answers.Enqueue("Yes")
+                update.btnGetInfo.PerformClick()
+                update.dgFieldsToUpdate.Rows(4).Cells(0).Value = False
+                update.dgFieldsToUpdate.Rows(2).Cells(0).Value = True
+                update.dgFieldsToUpdate.Rows(2).Cells(2).Value = "Noir"
+                Answers.Enqueue("Yes")
+                update.btnSave.PerformClick()
+                Dim movies = main.LibraryDataSet.Movies.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("Name"), r("Genre"), r("Rating"), r("Cover"))).ToArray()
+                Assert.Equal({"Wrong name|Noir|8,1|", "Other|None|1|"}, movies)
             End Sub)
     End Sub
 

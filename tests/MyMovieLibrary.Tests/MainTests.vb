@@ -118,6 +118,13 @@ Public Class MainTests
                 Assert.Equal({"Beta"}, visible())
                 main.cbSearchYearTo.Text = ""
                 Assert.Equal({"Alphaville", "Beta"}, visible())
+                ' A search that matches nothing lists no movie; Clear all brings them all back.
+                main.tbSearchName.Text = "zzz"
+                Assert.Empty(visible())
+                main.ButtonSpecHeaderGroup2.PerformClick(main)
+                Assert.Equal({"Alpha", "Alphaville", "Beta"}, visible())
+                Assert.True(main.dgMovieList.Rows(0).Selected)
+                Assert.Equal("Alpha (1990)", main.lbName.Text)
             End Sub)
     End Sub
 
