@@ -50,11 +50,7 @@ Public Class AddFolderTests
     <Fact>
     Public Sub FolderIsSearchedOnImdbFixedByManualSearchAndAdded()
         Dim main = ShowMain()
-        Dim folder As String = Home & "/movies" & Guid.NewGuid().ToString("N")
-        IO.Directory.CreateDirectory(folder)
-        For Each file In {"The.Silent.Harbor.1999.avi", "Copper.Sky.avi", "Lights.On.Harbor.Road.avi", "notes.txt"}
-            IO.File.WriteAllText(folder & "/" & file, "")
-        Next
+        Dim folder = MovieFolder("The.Silent.Harbor.1999.avi", "Copper.Sky.avi", "Lights.On.Harbor.Road.avi", "notes.txt")
         Run(Sub()
                 main.ReadFromSettingsDatabase("MovieFolders", folder)
                 Dim add = Forms.AddFolder
