@@ -244,6 +244,10 @@ Partial Public Class Main
             ShowDetailedValues(ID)
         ElseIf HideLater >= 0 Then
             MoviesBindingSource.Filter = "false"
+            ' With no movie listed, the buttons that act on the selected row wait for a match.
+            btnEditMovie.Enabled = False
+            btnDelete.Enabled = False
+            btnPlayMovie.Enabled = False
         End If
 
     End Sub

@@ -121,6 +121,7 @@ Public Class MainTests
                 ' A search that matches nothing lists no movie; Clear all brings them all back.
                 main.tbSearchName.Text = "zzz"
                 Assert.Empty(visible())
+                Assert.False(main.btnDelete.Enabled)
                 main.ButtonSpecHeaderGroup2.PerformClick(main)
                 Assert.Equal({"Alpha", "Alphaville", "Beta"}, visible())
                 Assert.True(main.dgMovieList.Rows(0).Selected)
