@@ -284,18 +284,36 @@ Namespace ComponentFactory.Krypton.Toolkit
     Public Class KryptonForm
         Inherits Form
         Public ReadOnly Property ButtonSpecs As New List(Of ButtonSpecAny)
+        Private strip As Panel
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-            ' The form's help buttons sit in the top right corner of the window.
-            Dim x As Integer = ClientSize.Width
-            For Each spec In ButtonSpecs
-                Dim b As Button = spec.MakeButton()
-                x -= b.PreferredSize.Width
-                b.Location = New Point(x, 0)
-                b.Anchor = AnchorStyles.Top Or AnchorStyles.Right
-                Controls.Add(b)
-                b.BringToFront()
-            Next
+            ' The real toolkit draws the form's help buttons in the caption bar. With no window manager
+            ' there is none, so they get a strip of their own at the top, and the form grows by its
+            ' height, its controls keeping their places below it.
+            If ButtonSpecs.Count > 0 AndAlso strip Is Nothing Then
+                strip = New Panel With {.Width = ClientSize.Width, .BackColor = SystemColors.ActiveCaption}
+                Dim x As Integer = strip.Width
+                For Each spec In ButtonSpecs
+                    Dim b As Button = spec.MakeButton()
+                    x -= b.PreferredSize.Width
+                    b.Location = New Point(x, 0)
+                    b.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+                    strip.Height = b.PreferredSize.Height
+                    strip.Controls.Add(b)
+                Next
+                Dim places = Controls.Cast(Of Control).Where(Function(c) c.Dock = DockStyle.None).ToDictionary(Function(c) c, Function(c) c.Bounds)
+                Height += strip.Height
+                For Each c In places.Keys
+                    c.Bounds = New Rectangle(places(c).X, places(c).Y + strip.Height, places(c).Width, places(c).Height)
+                Next
+                strip.Dock = DockStyle.Top
+                Controls.Add(strip)
+            End If
             MyBase.OnLoad(e)
+            ' Load handlers place controls as designed, so what they put under the strip goes below it.
+            If strip Is Nothing Then Return
+            For Each c As Control In Controls
+                If c IsNot strip AndAlso c.Dock = DockStyle.None AndAlso c.Top < strip.Height Then c.Top += strip.Height
+            Next
         End Sub
     End Class
 
