@@ -50,11 +50,8 @@ Public Class AddFolderTests
     <Fact>
     Public Sub FolderIsSearchedOnImdbFixedByManualSearchAndAdded()
         Dim main = ShowMain()
-        Dim folder = MovieFolder("The.Silent.Harbor.1999.avi", "Copper.Sky.avi", "Lights.On.Harbor.Road.avi", "notes.txt")
         Run(Sub()
-                main.ReadFromSettingsDatabase("MovieFolders", folder)
-                Dim add = Forms.AddFolder
-                add.Show()
+                Dim add = ShowAddFolder(main, "The.Silent.Harbor.1999.avi", "Copper.Sky.avi", "Lights.On.Harbor.Road.avi", "notes.txt")
                 Assert.Equal(3, add.dgFilelist.Rows.Count)
                 Assert.Equal("The Silent Harbor 1999", RowOf(add, "The.Silent.Harbor.1999.avi").Cells(2).Value)
                 add.btnSearch.PerformClick()
@@ -79,13 +76,16 @@ Public Class AddFolderTests
         Assert.True(IO.File.Exists(DataPath & "/Cover/tt0100005.jpg"))
     End Sub
 
-    Private Shared Function MovieFolder(ByVal ParamArray files As String()) As String
+    ''' <summary>Opens Add Folder on a new folder holding the files, the library's movie folder.</summary>
+    Private Shared Function ShowAddFolder(ByVal main As Main, ByVal ParamArray files As String()) As AddFolder
         Dim folder As String = Home & "/movies" & Guid.NewGuid().ToString("N")
         IO.Directory.CreateDirectory(folder)
         For Each file In files
             IO.File.WriteAllText(folder & "/" & file, "")
         Next
-        Return folder
+        main.ReadFromSettingsDatabase("MovieFolders", folder)
+        Forms.AddFolder.Show()
+        Return Forms.AddFolder
     End Function
 
     Private Shared Function Conversions(ByVal main As Main) As String()
@@ -96,11 +96,8 @@ Public Class AddFolderTests
     <Fact>
     Public Sub NewFilesAreTickedAndRemoveUncheckedDropsTheUntickedOnes()
         Dim main = ShowMain()
-        Dim folder = MovieFolder("a.avi", "b.avi", "c.avi")
         Run(Sub()
-                main.ReadFromSettingsDatabase("MovieFolders", folder)
-                Dim add = Forms.AddFolder
-                add.Show()
+                Dim add = ShowAddFolder(main, "a.avi", "b.avi", "c.avi")
                 Assert.All(add.dgFilelist.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.Equal(CObj(True), r.Cells(0).FormattedValue))
                 RowOf(add, "b.avi").Cells(0).Value = False
                 Answers.Enqueue("Yes")
@@ -113,7 +110,6 @@ Public Class AddFolderTests
     <Fact>
     Public Sub ConversionTypedIntoSettingsIsSavedOnceAndRefinesNames()
         Dim main = ShowMain()
-        Dim folder = MovieFolder("Copper.Sky.2016.DVDRip.avi")
         Run(Sub()
                 Dim settings = Forms.Settings
                 settings.Show()
@@ -129,9 +125,7 @@ Public Class AddFolderTests
                 Forms.Settings.lbSettingsMenu.SelectedIndex = 2
                 Forms.Settings.btnAddMovie.PerformClick()
                 Assert.Equal({"DVDRip|"}, Conversions(main))
-                main.ReadFromSettingsDatabase("MovieFolders", folder)
-                Dim add = Forms.AddFolder
-                add.Show()
+                Dim add = ShowAddFolder(main, "Copper.Sky.2016.DVDRip.avi")
                 Assert.Equal("Copper Sky 2016 ", add.dgFilelist.Rows(0).Cells(2).Value)
                 add.btnSearch.PerformClick()
                 Assert.Equal("Copper Sky (2016)", add.dgFilelist.Rows(0).Cells(3).Value)
@@ -142,7 +136,6 @@ Public Class AddFolderTests
     <Fact>
     Public Sub ConversionRemovedInSettingsIsDeletedAndAnEmptyBeforeChangesNothing()
         Dim main = ShowMain()
-        Dim folder = MovieFolder("Copper.Sky.avi")
         Run(Sub()
                 main.LibraryDataSet.FilenameConversion.Rows.Add(Nothing, "Sky", "Lake")
                 main.LibraryDataSet.FilenameConversion.Rows.Add(Nothing, DBNull.Value, "x")
@@ -155,10 +148,9 @@ Public Class AddFolderTests
                 settings.KryptonButton4.PerformClick()
                 settings.btnAddMovie.PerformClick()
                 Assert.Equal({"|x"}, Conversions(main))
-                main.ReadFromSettingsDatabase("MovieFolders", folder)
-                Forms.AddFolder.Show()
-                Assert.Equal("Copper Sky", Forms.AddFolder.dgFilelist.Rows(0).Cells(2).Value)
-                Forms.AddFolder.Close()
+                Dim add = ShowAddFolder(main, "Copper.Sky.avi")
+                Assert.Equal("Copper Sky", add.dgFilelist.Rows(0).Cells(2).Value)
+                add.Close()
             End Sub)
     End Sub
 End Class

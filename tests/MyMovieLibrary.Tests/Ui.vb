@@ -78,12 +78,12 @@ Friend Module Ui
             End Function)
     End Sub
 
-    ''' <summary>Waits, with the UI thread's loop running, until the condition holds.</summary>
     ''' <summary>Raises a control's event the way a user's action does, through its protected On... method.</summary>
     Public Sub Raise(ByVal target As Object, ByVal handler As String, ByVal e As EventArgs)
         target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
     End Sub
 
+    ''' <summary>Waits, with the UI thread's loop running, until the condition holds.</summary>
     Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
         Dim until As Date = Date.Now.AddSeconds(seconds)
         Do Until Run(condition)
