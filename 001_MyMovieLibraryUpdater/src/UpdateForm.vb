@@ -69,16 +69,17 @@ Public Class UpdateForm
         Dim settingsneeded As New List(Of String)
         Dim settingsneededValue As New List(Of String)
         Try
-            Dim dbConn As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataPath & "\Library.mdb;")
-            dbConn.Open()
-            Dim mycommand As New OleDb.OleDbCommand("SELECT * from Settings", dbConn)
-            Dim dr As OleDb.OleDbDataReader
-            dr = mycommand.ExecuteReader
-            Do While dr.Read
-                settingsneeded.Add(dr(1))
-                settingsneededValue.Add(dr(2))
-            Loop
-            dbConn.Close()
+            Using dbConn As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataPath & "\Library.mdb;")
+                dbConn.Open()
+                Dim mycommand As New OleDb.OleDbCommand("SELECT * from Settings", dbConn)
+                Dim dr As OleDb.OleDbDataReader
+                dr = mycommand.ExecuteReader
+                Do While dr.Read
+                    settingsneeded.Add(dr(1))
+                    settingsneededValue.Add(dr(2))
+                Loop
+                dbConn.Close()
+            End Using
         Catch ex As OleDb.OleDbException
             WriteDebugLog("Failed to get settings from database: " & ex.Message & vbCrLf & ex.StackTrace)
             MsgBox(ex.Message & vbCrLf & ex.StackTrace)
@@ -214,13 +215,13 @@ Public Class UpdateForm
 
         If DatabaseRequiresUpdate Then
             'Take backup
-            lbStatus.Text = "Creating backup. Please wait..."
+            Me.Invoke(Sub() lbStatus.Text = "Creating backup. Please wait...")
 
             Dim BackupHour As String = My.Computer.Clock.LocalTime.Hour
             Dim BackupMinute As String = My.Computer.Clock.LocalTime.Minute
-            Dim FullReplaceDate As String = My.Computer.Clock.LocalTime.Date.Year & "." & My.Computer.Clock.LocalTime.Date.Month & "." & My.Computer.Clock.LocalTime.Date.Day & "_" & BackupHour & "." & BackupMinute
             If BackupHour < 10 Then BackupHour = "0" & BackupHour
             If BackupMinute < 10 Then BackupMinute = "0" & BackupMinute
+            Dim FullReplaceDate As String = My.Computer.Clock.LocalTime.Date.Year & "." & My.Computer.Clock.LocalTime.Date.Month & "." & My.Computer.Clock.LocalTime.Date.Day & "_" & BackupHour & "." & BackupMinute
             BackupDir = BackupDir & "\MyMovieLibraryBackup_BeforeUpdate_" & FullReplaceDate & ".mmlb"
             WriteDebugLog("Creating backup: '" & BackupDir & "'...")
             My.Computer.FileSystem.WriteAllText(DataPath & "\backup.nfo", "Database version: " & CurrentDBversion & vbCrLf & "Date and time: " & My.Computer.Clock.LocalTime.Date & " - " & BackupHour & ":" & BackupMinute & vbCrLf & "Description: Backup on update" & vbCrLf & "User: " & My.User.Name, False)
@@ -243,7 +244,7 @@ Public Class UpdateForm
             End If
 
             'Execute db update queries
-            lbStatus.Text = "Updating the database. Please wait..."
+            Me.Invoke(Sub() lbStatus.Text = "Updating the database. Please wait...")
             For i = 0 To NewDbVersionAdded.Count - 1
                 WriteDebugLog("Updating database from " & CurrentDBversion & " to " & NewDbVersionAdded(i) & "...")
 
@@ -253,11 +254,12 @@ Public Class UpdateForm
                     For Each dirty As String In DatabaseFileTextSplitByLine
                         'for hvide query
                         If Not dirty = "" Then
-                            Dim dbConn As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataPath & "\Library.mdb;")
-                            dbConn.Open()
-                            Dim mycommand As New OleDb.OleDbCommand(dirty, dbConn)
-                            Dim isn As Integer = mycommand.ExecuteNonQuery()
-                            dbConn.Close()
+                            Using dbConn As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DataPath & "\Library.mdb;")
+                                dbConn.Open()
+                                Dim mycommand As New OleDb.OleDbCommand(dirty, dbConn)
+                                Dim isn As Integer = mycommand.ExecuteNonQuery()
+                                dbConn.Close()
+                            End Using
                         End If
                     Next
                     CurrentDBversion = NewDbVersionAdded(i)

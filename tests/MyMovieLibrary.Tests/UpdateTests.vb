@@ -72,11 +72,14 @@ Public Class UpdateTests
         Run(Sub() main.ReadFromSettingsDatabase("BackupDir", backups))
         Release(1250)
         Dim updater As My_Movie_Library_Updater.UpdateForm = Nothing
+        ' The worker's status lines reach the form through its own thread.
+        Control.CheckForIllegalCrossThreadCalls = True
         Run(Sub()
                 updater = New My_Movie_Library_Updater.UpdateForm()
                 updater.Show()
             End Sub)
         WaitFor(Function() updater.IsDisposed, 60)
+        Control.CheckForIllegalCrossThreadCalls = False
         WaitFor(Function() ProgramRestarted(), 30)
         StopRestartedPrograms()
         Assert.Empty(Messages)
