@@ -313,8 +313,8 @@ Public Class AddFolder
         System.Windows.Forms.Application.DoEvents()
         Dim ResultArray(1) As String
         Dim IMDBResultList As New List(Of String)
-        ' Only spaces are encoded. Other characters in the keyword go into the URL as they are.
-        LoadBrowserAndWait("http://www.imdb.com/find?s=all&q=" & Keyword.Replace(" ", "+"))
+        ' The keyword is URL-encoded, with spaces as "+".
+        LoadBrowserAndWait("http://www.imdb.com/find?s=all&q=" & Uri.EscapeDataString(Keyword).Replace("%20", "+"))
         ' A page with the search title is a result list. Any other page is treated as a single
         ' title page and parsed from its meta title and canonical link.
         If HTMLsource.Contains("<title>IMDb Search</title>") Then
@@ -463,13 +463,13 @@ Public Class AddFolder
             Dim MoviesToExcludeString As String = ""
             For i = dgFilelist.Rows.Count - 1 To 0 Step -1
                 If dgFilelist.Rows(i).Cells(0).Value = True And dgFilelist.Rows(i).IsNewRow = False Then
-                    ' Each path is prefixed with ";" and the first one is cut below, e.g. ";B;A"
-                    ' becomes "B;A".
+                    ' Each path is prefixed with ";", and the paths go after the stored list below,
+                    ' less a leading ";": stored "C" gives "C;B;A", and nothing stored "B;A".
                     MoviesToExcludeString = MoviesToExcludeString & ";" & dgFilelist.Rows(i).Cells(6).Value
                     dgFilelist.Rows.RemoveAt(i)
                 End If
             Next
-            If Not MoviesToExcludeString = "" Then Main.WriteToSettingsDatabase("MoviesToExclude", MoviesToExcludeString.Remove(0, 1))
+            If Not MoviesToExcludeString = "" Then Main.WriteToSettingsDatabase("MoviesToExclude", (Main.ReadFromSettingsDatabase("MoviesToExclude", "") & MoviesToExcludeString).TrimStart(";"c))
         End If
     End Sub
     Private Sub btnRemoveUnchecked_Click(sender As Object, e As System.EventArgs) Handles btnRemoveUnchecked.Execute
@@ -489,7 +489,7 @@ Public Class AddFolder
                     dgFilelist.Rows.RemoveAt(i)
                 End If
             Next
-            If Not MoviesToExcludeString = "" Then Main.WriteToSettingsDatabase("MoviesToExclude", MoviesToExcludeString.Remove(0, 1))
+            If Not MoviesToExcludeString = "" Then Main.WriteToSettingsDatabase("MoviesToExclude", (Main.ReadFromSettingsDatabase("MoviesToExclude", "") & MoviesToExcludeString).TrimStart(";"c))
         End If
     End Sub
     Private Sub btnCancel_Click(sender As Object, e As System.EventArgs) Handles btnCancel.Click

@@ -11,7 +11,7 @@ Public Class AddMovie
     Public Results(,) As String
 
     Private Sub btnBrowseFilepath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseFilepath.Click
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
 
         tbFilepath.Text = OpenFileDialog1.FileName
         tbLocation.Text = OpenFileDialog1.FileName
@@ -140,13 +140,11 @@ Public Class AddMovie
         If Results(0, 0) = "ResultPage" Then
             GroupIMDB.ValuesSecondary.Heading = "Movie found"
 
-            'Clear all textfields
+            'Clear all textfields but the file the user chose
             tbActors.Text = ""
             tbDirector.Text = ""
-            tbFilepath.Text = ""
             tbGenre.Text = ""
             tbIMDB.Text = ""
-            tbLocation.Text = ""
             tbName.Text = ""
             tbNotes.Text = ""
             tbPlot.Text = ""
@@ -187,19 +185,17 @@ Public Class AddMovie
     End Sub
 
     ''' <summary>
-    ''' All fields are cleared first so that values from a previous movie never mix with the new
-    ''' one.
+    ''' All fields but the file path and location the user chose are cleared first so that values
+    ''' from a previous movie never mix with the new one.
     ''' </summary>
     Sub GetMovieInformation(ByVal IMDBid As String, ByVal Type As Integer)
         'Type 0 = Search, 1 = Result page
 
-        'Clear all textfields
+        'Clear all textfields but the file the user chose
         tbActors.Text = ""
         tbDirector.Text = ""
-        tbFilepath.Text = ""
         tbGenre.Text = ""
         tbIMDB.Text = ""
-        tbLocation.Text = ""
         tbName.Text = ""
         tbNotes.Text = ""
         tbPlot.Text = ""
@@ -246,10 +242,11 @@ Public Class AddMovie
             NoCover = False
 
             'Load the cover image to memory 
-            Dim fs As New System.IO.FileStream(Main.DataPath & CoverPath, IO.FileMode.Open, IO.FileAccess.Read)
-            PictureBox1.Image = System.Drawing.Image.FromStream(fs)
+            Using fs As New System.IO.FileStream(Main.DataPath & CoverPath, IO.FileMode.Open, IO.FileAccess.Read)
+                PictureBox1.Image = New Bitmap(System.Drawing.Image.FromStream(fs))
 
-            fs.Close()
+                fs.Close()
+            End Using
 
             GroupEditCover.ValuesSecondary.Heading = "Change or remove this photo"
         End If
@@ -325,8 +322,10 @@ Public Class AddMovie
 
             'Set picturebox1 to show new cover
             fs = New System.IO.FileStream(Main.DataPath & CoverPath, IO.FileMode.Open, IO.FileAccess.Read)
-            PictureBox1.Image = System.Drawing.Image.FromStream(fs)
-            fs.Close()
+            Using fs
+                PictureBox1.Image = New Bitmap(System.Drawing.Image.FromStream(fs))
+                fs.Close()
+            End Using
 
             NoCover = False
         End If

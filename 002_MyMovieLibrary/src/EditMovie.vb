@@ -83,9 +83,10 @@ Public Class EditMovie
         ' an empty Cover.
         If My.Computer.FileSystem.FileExists(Main.DataPath & CoverPath) = True Then ' Loading the image
             FS = New FileStream(Main.DataPath & CoverPath, FileMode.Open, FileAccess.Read)
-
-            Me.PictureBox1.Image = Image.FromStream(FS)
-            FS.Close()
+            Using FS
+                Me.PictureBox1.Image = New Bitmap(Image.FromStream(FS))
+                FS.Close()
+            End Using
         Else
             Me.PictureBox1.Image = My.Resources.cover2
             NoCover = True
@@ -129,8 +130,8 @@ Public Class EditMovie
         MovieRow.Media = cbMedia.Text
         MovieRow.Notes = tbNotes.Text
         MovieRow.Location = tbLocation.Text
-        ' An empty duration is saved as 0.
-        If Not tbDuration.Text = "" Then
+        ' An empty or non-numeric duration is saved as 0.
+        If IsNumeric(tbDuration.Text) Then
             MovieRow.Duration = CInt(tbDuration.Text)
         Else
             MovieRow.Duration = 0
@@ -184,7 +185,7 @@ Public Class EditMovie
                     ' Appends "B" before the extension until the name is free, e.g.
                     ' "\Cover\Unknown.jpg" becomes "\Cover\UnknownB.jpg", then
                     ' "\Cover\UnknownBB.jpg", so an existing cover file is never overwritten.
-                    CoverPath = CoverPath.Replace(".jpg", "B.jpg")
+                    CoverPath = IO.Path.ChangeExtension(CoverPath, Nothing) & "B" & IO.Path.GetExtension(CoverPath)
                 Else
                     NotNewName = True
                 End If
@@ -193,9 +194,10 @@ Public Class EditMovie
             My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileName, Main.DataPath & CoverPath, True)
             Application.DoEvents()
             FS = New FileStream(Main.DataPath & CoverPath, FileMode.Open, FileAccess.Read)
-
-            Me.PictureBox1.Image = Image.FromStream(FS)
-            FS.Close()
+            Using FS
+                Me.PictureBox1.Image = New Bitmap(Image.FromStream(FS))
+                FS.Close()
+            End Using
 
             NoCover = False
         End If
@@ -219,10 +221,10 @@ Public Class EditMovie
 
 #Region "Browse for file location"
     Private Sub btnBrowseFilepath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseFilepath.Click
-        ' Presets the dialog with the current path. If the dialog is cancelled, FileName keeps
-        ' that value. Both Filepath and Location receive the chosen name.
+        ' Presets the dialog with the current path. If the dialog is cancelled, nothing changes.
+        ' Both Filepath and Location receive the chosen name.
         OpenFileDialog2.FileName = tbFilepath.Text
-        OpenFileDialog2.ShowDialog()
+        If OpenFileDialog2.ShowDialog() = DialogResult.Cancel Then Exit Sub
 
         tbFilepath.Text = OpenFileDialog2.FileName
         tbLocation.Text = OpenFileDialog2.FileName

@@ -289,9 +289,8 @@ Module IMDB
         Dim YearOLD As String
         Dim j As Integer
 
-        ' Only spaces are converted; other characters in Keyword go into the query string as they
-        ' are.
-        MoviePage = IMDB.LoadBrowserAndWait("http://www.imdb.com/find?s=all&q=" + Keyword.Replace(" ", "+"))
+        ' Keyword is URL-encoded, with spaces as "+".
+        MoviePage = IMDB.LoadBrowserAndWait("http://www.imdb.com/find?s=all&q=" + Uri.EscapeDataString(Keyword).Replace("%20", "+"))
         If MoviePage.Contains("<title>IMDb Search</title>") Then
             ' "<p><b>" must be on the page. Otherwise IndexOf returns -1 and Remove throws, and
             ' nothing here catches it.
@@ -680,8 +679,10 @@ Module IMDB
                     For Each foo As String In ThumbnailSplitted
                         ' The image URL runs through ".jpg" inclusive. The link skips href=" and
                         ' one more character.
-                        PictureURLs.Add(foo.Substring((foo.IndexOf("src=" + Chr(34)) + 5), foo.IndexOf(".jpg") + 4 - foo.IndexOf("src=" + Chr(34)) - 5))
+                        ' Both are parsed before either is added, so the two lists stay paired.
+                        Dim PictureURL As String = foo.Substring((foo.IndexOf("src=" + Chr(34)) + 5), foo.IndexOf(".jpg") + 4 - foo.IndexOf("src=" + Chr(34)) - 5)
                         PictureLinks.Add(foo.Substring((foo.IndexOf("href=" + Chr(34)) + 7), foo.IndexOf(Chr(34), foo.IndexOf("href=" + Chr(34)) + 7) - foo.IndexOf("href=" + Chr(34)) - 7))
+                        PictureURLs.Add(PictureURL)
                     Next
                 Catch
                 Finally

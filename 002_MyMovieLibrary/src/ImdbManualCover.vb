@@ -39,7 +39,7 @@ Public Class ImdbManualCover
             Exit Sub
         End If
         Dim fs As New IO.FileStream(Main.DataPath & cover, IO.FileMode.Open, IO.FileAccess.Read)
-        Dim picture As Image = Image.FromStream(fs)
+        Dim picture As Image = New Bitmap(Image.FromStream(fs))
         fs.Close()
         If InModule = "Edit" Then
             EditMovie.PictureBox1.Image = picture

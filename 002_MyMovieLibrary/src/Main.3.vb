@@ -116,17 +116,17 @@ Partial Public Class Main
 
     ''' <summary>
     ''' Arrow keys move to the next visible row in that direction, skipping rows hidden by
-    ''' filtering. For any other key, SelectedRow keeps its last value and is reselected if it is in
-    ''' range.
+    ''' filtering. For any other key, or with no cell selected, SelectedRow keeps its last value and
+    ''' is reselected if it is in range.
     ''' </summary>
     Private Sub dgMovieList_KyePressDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgMovieList.KeyDown
         Dim MovieIDInt As Integer
         Dim UpDown As String = ""
-        If e.KeyCode = Keys.Down Then
+        If e.KeyCode = Keys.Down And Me.dgMovieList.SelectedCells.Count > 0 Then
             SelectedRow = Me.dgMovieList.SelectedCells(0).RowIndex + 1
             UpDown = "Down"
         End If
-        If e.KeyCode = Keys.Up Then
+        If e.KeyCode = Keys.Up And Me.dgMovieList.SelectedCells.Count > 0 Then
             SelectedRow = Me.dgMovieList.SelectedCells(0).RowIndex - 1
             UpDown = "Up"
         End If
@@ -135,7 +135,7 @@ Partial Public Class Main
         ' e.g. -1 above the top row.
         Do Until ScanForVisibleRow = True
             If SelectedRow >= 0 And SelectedRow < dgMovieList.Rows.Count Then
-                If Me.dgMovieList.Rows(SelectedRow).Visible = False Then
+                If Me.dgMovieList.Rows(SelectedRow).Visible = False And Not UpDown = "" Then
                     If UpDown = "Down" Then
                         SelectedRow = SelectedRow + 1
                     End If

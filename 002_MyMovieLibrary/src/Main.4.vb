@@ -59,9 +59,8 @@ Partial Public Class Main
                 ' number, and half (rating0_1) once the value is at least half a point past the
                 ' previous whole number. For example, 7.5 gives seven full stars, a half eighth
                 ' star and two empty ones. The bands do not overlap, so at most one block runs. A
-                ' value above 0 and below 0.5, or below 0, matches no band, and the star images
-                ' keep whatever the previous selection set.
-                If value = 0 Then
+                ' value below 0.5 shows ten empty stars.
+                If value < 0.5 Then
                     pbR1.Image = My.Resources.rating0
                     pbR2.Image = My.Resources.rating0
                     pbR3.Image = My.Resources.rating0
@@ -380,9 +379,10 @@ Partial Public Class Main
             ' to supply the directory separator.
             If My.Computer.FileSystem.FileExists(DataPath & path2) Then
                 ' The cover file is opened read-only.
-                Dim fs As New System.IO.FileStream(DataPath & path2, FileMode.Open, FileAccess.Read)
-                PictureBox1.Image = Bitmap.FromStream(fs)
-                fs.Close()
+                Using fs As New System.IO.FileStream(DataPath & path2, FileMode.Open, FileAccess.Read)
+                    PictureBox1.Image = New Bitmap(Bitmap.FromStream(fs))
+                    fs.Close()
+                End Using
             Else
                 PictureBox1.Image = My.Resources.cover
             End If

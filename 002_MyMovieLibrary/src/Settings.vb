@@ -62,7 +62,7 @@ Public Class Settings
         'Set about
         Dim version = My.Application.Info.Version.ToString
         lbAbout.Text = "My Movie Library " & version.Substring(0, 8) & vbNewLine & "Created by Telvorix Software" & vbNewLine & "Web: mobasoftware.example/MyMovieLibrary" & vbNewLine & "Contact: contact@mobasoftware.example"
-        wbAbout.Navigate(My.Computer.FileSystem.CurrentDirectory & "\license.html")
+        wbAbout.Navigate(My.Application.Info.DirectoryPath & "\license.html")
 
         'Set update
         If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyMovieLibrary", "AutoUpdate", "1") = 1 Then cbAutoUpdate.Checked = True
@@ -223,12 +223,15 @@ Public Class Settings
     Private Sub KryptonButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KryptonButton8.Click
         Dim result As DialogResult = MessageBox.Show("Are you sure you want to remove the selected media?", "Remove?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If (result = DialogResult.Yes) Then
-            ' Runs backwards for the same reason as the fileformat list.
+            ' Runs backwards for the same reason as the fileformat list. The default index follows
+            ' its media down past removed entries, and goes to the first when its own is removed last.
             For i = lbMedia.Items.Count - 1 To 0 Step -1
                 If lbMedia.GetSelected(i) = True Then
                     lbMedia.Items.RemoveAt(i)
+                    If i < DeafaltMedia Then DeafaltMedia -= 1
                 End If
             Next
+            If DeafaltMedia >= lbMedia.Items.Count Then DeafaltMedia = 0
         End If
     End Sub
 
@@ -339,11 +342,11 @@ Public Class Settings
         Application.DoEvents()
         Dim updateCheck As Integer
         Try
-            ' If the download throws, updateCheck stays 0 and the check reports that no update is
-            ' available.
+            ' If the download throws, the check says so and stops.
             updateCheck = IMDB.LoadBrowserAndWait("http://mobasoftware.example/mymovielibrary/latestbuild.txt")
         Catch
-
+            lbUpdate.Text = "Current version: " & version.Substring(0, 8) & vbNewLine & "Could not check for update."
+            Exit Sub
         Finally
 
         End Try

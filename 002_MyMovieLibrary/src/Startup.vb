@@ -21,7 +21,7 @@ Public Class Startup
 
         ready = False
         If Not My.Computer.FileSystem.FileExists(location + "\Library.mdb") Then
-            My.Computer.FileSystem.CopyFile(My.Computer.FileSystem.CurrentDirectory + "\EmptyLibrary.mdb", location + "\Library.mdb")
+            My.Computer.FileSystem.CopyFile(My.Application.Info.DirectoryPath + "\EmptyLibrary.mdb", location + "\Library.mdb")
             My.Computer.FileSystem.CreateDirectory(location + "\Cover")
             ready = False
             Main.Show()
@@ -96,7 +96,7 @@ Public Class Startup
     Private Sub BackgroundWorker1_done(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Me.Close()
         If Restart Then
-            System.Diagnostics.Process.Start(IO.Path.Combine(My.Computer.FileSystem.CurrentDirectory(), "My Movie Library.exe"))
+            System.Diagnostics.Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "My Movie Library.exe"))
         End If
     End Sub
 
@@ -105,28 +105,28 @@ Public Class Startup
         Dim versionText As String
         Dim count As Integer
 
-        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CurrentDirectory + "\Update.exe") Then
+        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath + "\Update.exe") Then
 
-            info = FileVersionInfo.GetVersionInfo(My.Computer.FileSystem.CurrentDirectory + "\Update.exe")
+            info = FileVersionInfo.GetVersionInfo(My.Application.Info.DirectoryPath + "\Update.exe")
             versionText = info.FileVersion
             ' The first character of the file version must be 3. A missing file leaves the count
             ' at 0, and Update.exe wins over Update2.exe.
             count = versionText.Substring(0, 1)
         End If
         Dim count2 As Integer
-        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CurrentDirectory + "\Update2.exe") Then
-            info = FileVersionInfo.GetVersionInfo(My.Computer.FileSystem.CurrentDirectory + "\Update2.exe")
+        If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath + "\Update2.exe") Then
+            info = FileVersionInfo.GetVersionInfo(My.Application.Info.DirectoryPath + "\Update2.exe")
             versionText = info.FileVersion
             count2 = versionText.Substring(0, 1)
         End If
         If count = 3 Then
             Main.ExitFast = True
-            System.Diagnostics.Process.Start(IO.Path.Combine(My.Computer.FileSystem.CurrentDirectory, "Update.exe"))
+            System.Diagnostics.Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "Update.exe"))
 
             Application.Exit()
         ElseIf count2 = 3 Then
             Main.ExitFast = True
-            System.Diagnostics.Process.Start(IO.Path.Combine(My.Computer.FileSystem.CurrentDirectory, "Update2.exe"))
+            System.Diagnostics.Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "Update2.exe"))
 
             Application.Exit()
         Else

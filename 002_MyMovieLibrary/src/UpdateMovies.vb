@@ -70,74 +70,77 @@ Public Class UpdateMovies
             Dim info As New List(Of String)
             Dim urlId As String = ""
             Dim index As String = ""
-            For countRows = 0 To Me.dgListOfMovies.Rows.Count - 1
-                If Me.dgListOfMovies.Rows(countRows).Cells(0).Value = True Then
-                    Me.lbStatus.Text = "Updating '" & Me.dgListOfMovies.Rows(countRows).Cells(2).Value & "'. Please wait..."
-                    Application.DoEvents()
-                    urlId = ""
-                    index = ""
-                    For countValue = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
-                        ' The scan goes by ID because Fill reloads the table after each save, so a
-                        ' cached position could point at another movie. If more than one row
-                        ' matches, the last one wins.
-                        If Main.LibraryDataSet.Movies.Rows(countValue).Item(0) = Me.dgListOfMovies.Rows(countRows).Cells(1).Value Then
-                            ' Column 8 holds the IMDB ID. An empty ID skips the movie and does not
-                            ' advance the bar.
-                            urlId = Main.LibraryDataSet.Movies.Rows(countValue).Item(8)
-                            index = countValue
-                        End If
-                    Next
-                    If urlId <> "" Then
-                        info.Clear()
-                        info = IMDB.GetMovieInformation(0, urlId)
-                        ' Column 5 stores this value when field row 4 is ticked, so it is saved
-                        ' with commas in place of dots.
-                        info(4) = info(4).Replace(".", ",")
-                        ' An empty info(9) becomes 0, so column 14 never receives an empty string.
-                        If info(9) = "" Then
-                            info(9) = 0
-                        End If
-                        Dim row As LibraryDataSet.MoviesRow
-                        row = CType(Main.LibraryDataSet.Movies.Rows(index), LibraryDataSet.MoviesRow)
-                        ' Only field rows 0-6 (columns 1-7) take info(0)-info(6). Rows 9 and 13
-                        ' are handled separately, and other ticked rows are not written.
-                        For count = 0 To 6
-                            If Me.dgFieldsToUpdate.Rows(count).Cells(0).Value = True Then
-                                row(count + 1) = info(count)
+            Try
+                For countRows = 0 To Me.dgListOfMovies.Rows.Count - 1
+                    If Me.dgListOfMovies.Rows(countRows).Cells(0).Value = True Then
+                        Me.lbStatus.Text = "Updating '" & Me.dgListOfMovies.Rows(countRows).Cells(2).Value & "'. Please wait..."
+                        Application.DoEvents()
+                        urlId = ""
+                        index = ""
+                        For countValue = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
+                            ' The scan goes by ID because Fill reloads the table after each save, so a
+                            ' cached position could point at another movie. If more than one row
+                            ' matches, the last one wins.
+                            If Main.LibraryDataSet.Movies.Rows(countValue).Item(0) = Me.dgListOfMovies.Rows(countRows).Cells(1).Value Then
+                                ' Column 8 holds the IMDB ID. An empty ID skips the movie and does not
+                                ' advance the bar.
+                                urlId = Main.LibraryDataSet.Movies.Rows(countValue).Item(8)
+                                index = countValue
                             End If
                         Next
-                        If Me.dgFieldsToUpdate.Rows(13).Cells(0).Value = True Then
-                            row(14) = info(9)
-                        End If
-                        If Me.dgFieldsToUpdate.Rows(9).Cells(0).Value = True Then
-                            Dim imagename As String = IMDB.GetMovieCover(info(7), info(8))
-                            ' "NoCover" leaves column 10 as it was.
-                            If imagename = "NoCover" Then
-                            Else
-                                row(10) = imagename
+                        If urlId <> "" Then
+                            info.Clear()
+                            info = IMDB.GetMovieInformation(0, urlId)
+                            ' Column 5 stores this value when field row 4 is ticked, so it is saved
+                            ' with commas in place of dots.
+                            info(4) = info(4).Replace(".", ",")
+                            ' An empty info(9) becomes 0, so column 14 never receives an empty string.
+                            If info(9) = "" Then
+                                info(9) = 0
                             End If
+                            Dim row As LibraryDataSet.MoviesRow
+                            row = CType(Main.LibraryDataSet.Movies.Rows(index), LibraryDataSet.MoviesRow)
+                            ' Only field rows 0-6 (columns 1-7) take info(0)-info(6). Rows 9 and 13
+                            ' are handled separately, and other ticked rows are not written.
+                            For count = 0 To 6
+                                If Me.dgFieldsToUpdate.Rows(count).Cells(0).Value = True Then
+                                    row(count + 1) = info(count)
+                                End If
+                            Next
+                            If Me.dgFieldsToUpdate.Rows(13).Cells(0).Value = True Then
+                                row(14) = info(9)
+                            End If
+                            If Me.dgFieldsToUpdate.Rows(9).Cells(0).Value = True Then
+                                Dim imagename As String = IMDB.GetMovieCover(info(7), info(8))
+                                ' "NoCover" leaves column 10 as it was.
+                                If imagename = "NoCover" Then
+                                Else
+                                    row(10) = imagename
+                                End If
+                            End If
+                            ' Each movie is saved and the table refilled before the next one. A
+                            ' failure partway leaves earlier movies already saved.
+                            Main.MoviesTableAdapter.Update(row)
+                            'Update Datagridview
+                            Main.MoviesTableAdapter.Fill(Main.LibraryDataSet.Movies)
+                            Me.ProgressBar1.Value = Me.ProgressBar1.Value + 1
+                            Application.DoEvents()
                         End If
-                        ' Each movie is saved and the table refilled before the next one. A
-                        ' failure partway leaves earlier movies already saved.
-                        Main.MoviesTableAdapter.Update(row)
-                        'Update Datagridview
-                        Main.MoviesTableAdapter.Fill(Main.LibraryDataSet.Movies)
-                        Me.ProgressBar1.Value = Me.ProgressBar1.Value + 1
-                        Application.DoEvents()
                     End If
-                End If
-            Next
-            Me.ProgressBar1.Value = countMovies
-            Application.DoEvents()
-            ' Holds the full bar on screen briefly before the panel hides.
-            Threading.Thread.Sleep(500)
-            'Unhide controls
-            Me.GroupMoviesToUpdate.Enabled = True
-            Me.GroupWhatToChange.Enabled = True
-            Me.btnCancel.Enabled = True
-            Me.btnGetInfo.Enabled = True
-            Me.btnSave.Enabled = True
-            Me.PanelProgress.Hide()
+                Next
+                Me.ProgressBar1.Value = countMovies
+                Application.DoEvents()
+                ' Holds the full bar on screen briefly before the panel hides.
+                Threading.Thread.Sleep(500)
+            Finally
+                'Unhide controls
+                Me.GroupMoviesToUpdate.Enabled = True
+                Me.GroupWhatToChange.Enabled = True
+                Me.btnCancel.Enabled = True
+                Me.btnGetInfo.Enabled = True
+                Me.btnSave.Enabled = True
+                Me.PanelProgress.Hide()
+            End Try
         End If
     End Sub
 
@@ -162,43 +165,46 @@ Public Class UpdateMovies
             Me.PanelProgress.Show()
 
             Dim index As String = ""
-            For countRows = 0 To Me.dgListOfMovies.Rows.Count - 1
-                If Me.dgListOfMovies.Rows(countRows).Cells(0).Value = True Then
-                    Me.lbStatus.Text = "Updating '" & Me.dgListOfMovies.Rows(countRows).Cells(2).Value & "'. Please wait..."
-                    Application.DoEvents()
-                    index = ""
-                    For countValue = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
-                        If Main.LibraryDataSet.Movies.Rows(countValue).Item(0) = Me.dgListOfMovies.Rows(countRows).Cells(1).Value Then
-                            index = countValue
-                        End If
-                    Next
+            Try
+                For countRows = 0 To Me.dgListOfMovies.Rows.Count - 1
+                    If Me.dgListOfMovies.Rows(countRows).Cells(0).Value = True Then
+                        Me.lbStatus.Text = "Updating '" & Me.dgListOfMovies.Rows(countRows).Cells(2).Value & "'. Please wait..."
+                        Application.DoEvents()
+                        index = ""
+                        For countValue = 0 To Main.LibraryDataSet.Movies.Rows.Count - 1
+                            If Main.LibraryDataSet.Movies.Rows(countValue).Item(0) = Me.dgListOfMovies.Rows(countRows).Cells(1).Value Then
+                                index = countValue
+                            End If
+                        Next
 
-                    Dim row As LibraryDataSet.MoviesRow
-                    row = CType(Main.LibraryDataSet.Movies.Rows(index), LibraryDataSet.MoviesRow)
-                    ' The typed "New Value" text is written as-is to columns 1-7. Ticked rows past
-                    ' 6 are not applied here.
-                    For count = 0 To 6
-                        If Me.dgFieldsToUpdate.Rows(count).Cells(0).Value = True Then
-                            row(count + 1) = Me.dgFieldsToUpdate.Rows(count).Cells(2).Value
-                        End If
-                    Next
-                    Main.MoviesTableAdapter.Update(row)
-                    'Update Datagridview
-                    Main.MoviesTableAdapter.Fill(Main.LibraryDataSet.Movies)
-                    Me.ProgressBar1.Value = Me.ProgressBar1.Value + 1
-                    Application.DoEvents()
-                End If
-            Next
-            Me.ProgressBar1.Value = countMovies
-            Application.DoEvents()
-            Threading.Thread.Sleep(500)
-            'Unhide controls
-            Me.GroupMoviesToUpdate.Enabled = True
-            Me.GroupWhatToChange.Enabled = True
-            Me.btnCancel.Enabled = True
-            Me.btnGetInfo.Enabled = True
-            Me.btnSave.Enabled = True
-            Me.PanelProgress.Hide()
+                        Dim row As LibraryDataSet.MoviesRow
+                        row = CType(Main.LibraryDataSet.Movies.Rows(index), LibraryDataSet.MoviesRow)
+                        ' The typed "New Value" text is written as-is to columns 1-7. Ticked rows past
+                        ' 6 are not applied here.
+                        For count = 0 To 6
+                            If Me.dgFieldsToUpdate.Rows(count).Cells(0).Value = True Then
+                                row(count + 1) = Me.dgFieldsToUpdate.Rows(count).Cells(2).Value
+                            End If
+                        Next
+                        Main.MoviesTableAdapter.Update(row)
+                        'Update Datagridview
+                        Main.MoviesTableAdapter.Fill(Main.LibraryDataSet.Movies)
+                        Me.ProgressBar1.Value = Me.ProgressBar1.Value + 1
+                        Application.DoEvents()
+                    End If
+                Next
+                Me.ProgressBar1.Value = countMovies
+                Application.DoEvents()
+                Threading.Thread.Sleep(500)
+            Finally
+                'Unhide controls
+                Me.GroupMoviesToUpdate.Enabled = True
+                Me.GroupWhatToChange.Enabled = True
+                Me.btnCancel.Enabled = True
+                Me.btnGetInfo.Enabled = True
+                Me.btnSave.Enabled = True
+                Me.PanelProgress.Hide()
+            End Try
         End If
     End Sub
 

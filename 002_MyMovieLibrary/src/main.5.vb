@@ -197,7 +197,8 @@ Partial Public Class Main
             If cbSearchYearFrom.Text = Nothing And cbSearchYearTo.Text = Nothing Then
                 yearMatch = True
             Else
-                Dim myear As Integer = dgMovieList.Rows(j).Cells(2).Value
+                ' A movie with no year is outside every year range.
+                Dim myear As Integer = If(IsNumeric(dgMovieList.Rows(j).Cells(2).Value), dgMovieList.Rows(j).Cells(2).Value, -1)
                 Dim yearfrom As Integer = 0
                 ' A missing or non-numeric bound is open-ended, e.g. From 1990 with To empty keeps
                 ' years 1990 to 9999.

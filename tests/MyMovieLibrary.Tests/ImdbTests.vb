@@ -4,10 +4,16 @@ Public Class ImdbTests
     <Fact>
     Public Sub AddMovieListsSeveralMatchesThenGetsInfoAndCoverAndSaves()
         Dim main = ShowMain()
+        Dim file As String = Home & "/harbor.avi"
+        IO.File.WriteAllText(file, "")
         Run(Sub()
                 Dim add = Forms.AddMovie
                 add.Show()
-                add.tbAddMovie.Text = "harbor"
+                ' The file browsed for names the search and stays the movie's file.
+                add.OpenFileDialog1.FileName = file
+                Answers.Enqueue("Open")
+                add.btnBrowseFilepath.PerformClick()
+                Assert.Equal("harbor", add.tbAddMovie.Text)
                 add.btnSearch.PerformClick()
                 Assert.Equal({"The Silent Harbor (1999)", "Harbor Lights (2004)"}, add.lbResults.Items.Cast(Of String).ToArray())
                 add.lbResults.SelectedIndex = 0
@@ -19,7 +25,7 @@ Public Class ImdbTests
                 Assert.True(IO.File.Exists(DataPath & "/Cover/tt0100001.jpg"))
                 add.btnAddCloseMovie.PerformClick()
                 Dim row = main.LibraryDataSet.Movies.Rows(0)
-                Assert.Equal({"The Silent Harbor", "7,5", "\Cover\tt0100001.jpg"}, {row("Name"), row("Rating"), row("Cover")})
+                Assert.Equal({"The Silent Harbor", "7,5", "\Cover\tt0100001.jpg", file, file}, {row("Name"), row("Rating"), row("Cover"), row("Filepath"), row("Location")})
             End Sub)
     End Sub
 
@@ -94,7 +100,7 @@ Public Class AddFolderTests
     End Function
 
     <Fact>
-    Public Sub NewFilesAreTickedAndRemoveUncheckedDropsTheUntickedOnes()
+    Public Sub NewFilesAreTickedAndRemovedOnesStayExcluded()
         Dim main = ShowMain()
         Run(Sub()
                 Dim add = ShowAddFolder(main, "a.avi", "b.avi", "c.avi")
@@ -103,7 +109,15 @@ Public Class AddFolderTests
                 Answers.Enqueue("Yes")
                 add.btnRemoveUnchecked.PerformExecute()
                 Assert.Equal({"a.avi", "c.avi"}, add.dgFilelist.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).OrderBy(Function(n) n).ToArray())
+                ' A later removal keeps the files removed before, and they come back excluded.
+                RowOf(add, "a.avi").Cells(0).Value = False
+                Answers.Enqueue("Yes")
+                add.btnRemoveChecked.PerformExecute()
                 add.Close()
+                Forms.AddFolder.Show()
+                Dim excluded = Forms.AddFolder.dgFilelist.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells(3).Value) = "File excluded")
+                Assert.Equal({"b.avi", "c.avi"}, excluded.Select(Function(r) CStr(r.Cells(1).Value)).OrderBy(Function(n) n).ToArray())
+                Forms.AddFolder.Close()
             End Sub)
     End Sub
 
@@ -162,13 +176,17 @@ Public Class CoverAndUpdateTests
         Dim main = ShowMain()
         AddMovie("Wrong name", "1900", "None", "1", imdb:="tt0100003")
         AddMovie("No id", "1900", "None", "1", imdb:="")
+        AddMovie("Not on IMDb", "1900", "None", "1", imdb:="tt0999999")
         Run(Sub()
                 Dim update = Forms.UpdateMovies
                 update.Show()
                 Assert.All(update.dgListOfMovies.Rows.Cast(Of DataGridViewRow).Concat(update.dgFieldsToUpdate.Rows.Cast(Of DataGridViewRow)), Sub(r) Assert.Equal(CObj(True), r.Cells(0).FormattedValue))
                 update.dgFieldsToUpdate.Rows(2).Cells(0).Value = False
                 Answers.Enqueue("Yes")
-                update.btnGetInfo.PerformClick()
+                ' The last movie's page is missing: the movies before it are saved, and the window is
+                ' usable again.
+                Assert.ThrowsAny(Of Net.WebException)(Sub() update.btnGetInfo.PerformClick())
+                Assert.True(update.btnCancel.Enabled And update.btnGetInfo.Enabled And Not update.PanelProgress.Visible)
                 Dim rows = main.LibraryDataSet.Movies.Rows.Cast(Of DataRow).ToDictionary(Function(r) CStr(r("IMDB ID")))
                 Assert.Equal({"Midnight Express Line", "2011", "None", "8,1", "Rhea Calloway", "104", "\Cover\tt0100003.jpg"},
                              {rows("tt0100003")("Name"), rows("tt0100003")("Release Year"), rows("tt0100003")("Genre"), rows("tt0100003")("Rating"), rows("tt0100003")("Director"), CStr(rows("tt0100003")("Duration")), rows("tt0100003")("Cover")})

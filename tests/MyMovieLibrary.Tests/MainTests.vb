@@ -70,7 +70,10 @@ Public Class MainTests
     <Fact>
     Public Sub EditMovieSavesTheChangedFields()
         Dim main = ShowMain()
-        AddMovie("Heat", "1995", "Crime", "8")
+        Dim image As New Bitmap(20, 30)
+        image.Save(DataPath & "/Cover/own.png")
+        image.Save(Home & "/new.png")
+        AddMovie("Heat", "1995", "Crime", "8", cover:="\Cover\own.png")
         Run(Sub()
                 main.SelectedRow = 0
                 Dim edit = Forms.EditMovie
@@ -78,10 +81,17 @@ Public Class MainTests
                 Assert.Equal("Heat", edit.tbName.Text)
                 edit.tbName.Text = "Heat 2"
                 edit.tbRating.Text = "6.5"
+                edit.tbDuration.Text = "two hours"
+                ' A new cover browsed for is copied beside the old one, under a free name.
+                edit.OpenFileDialog1.FileName = Home & "/new.png"
+                Answers.Enqueue("Open")
+                edit.btnBrowse.PerformExecute()
                 edit.btnAddMovie.PerformClick()
                 main.MoviesTableAdapter.Fill(main.LibraryDataSet.Movies)
-                Assert.Equal({"Heat 2", "6,5"}, {main.LibraryDataSet.Movies.Rows(0)("Name"), main.LibraryDataSet.Movies.Rows(0)("Rating")})
+                Dim row = main.LibraryDataSet.Movies.Rows(0)
+                Assert.Equal({"Heat 2", "6,5", "\Cover\ownB.png", "0"}, {row("Name"), row("Rating"), row("Cover"), CStr(row("Duration"))})
             End Sub)
+        Assert.True(IO.File.Exists(DataPath & "/Cover/ownB.png"))
     End Sub
 
     <Fact>
@@ -105,6 +115,7 @@ Public Class MainTests
         AddMovie("Alpha", "1990", "Drama", "5")
         AddMovie("Beta", "2000", "Comedy", "6")
         AddMovie("Alphaville", "2010", "Drama", "7")
+        AddMovie("Undated", Nothing, "Drama", "7")
         Run(Sub()
                 Dim visible = Function() main.dgMovieList.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Visible).Select(Function(r) CStr(r.Cells(1).Value)).OrderBy(Function(n) n).ToArray()
                 main.btnSearch.PerformClick()
@@ -118,14 +129,22 @@ Public Class MainTests
                 Assert.Equal({"Beta"}, visible())
                 main.cbSearchYearTo.Text = ""
                 Assert.Equal({"Alphaville", "Beta"}, visible())
-                ' A search that matches nothing lists no movie; Clear all brings them all back.
+                ' A search that matches nothing lists no movie, and the arrow keys find none;
+                ' Clear all brings them all back.
                 main.tbSearchName.Text = "zzz"
                 Assert.Empty(visible())
                 Assert.False(main.btnDelete.Enabled)
+                Raise(main.dgMovieList, "OnKeyDown", New KeyEventArgs(Keys.Down))
                 main.ButtonSpecHeaderGroup2.PerformClick(main)
-                Assert.Equal({"Alpha", "Alphaville", "Beta"}, visible())
+                Assert.Equal({"Alpha", "Alphaville", "Beta", "Undated"}, visible())
                 Assert.True(main.dgMovieList.Rows(0).Selected)
                 Assert.Equal("Alpha (1990)", main.lbName.Text)
+                ' Once the only listed movie is deleted, a key in the list leaves the others hidden.
+                main.tbSearchName.Text = "beta"
+                Answers.Enqueue("Yes")
+                main.btnDelete.PerformClick()
+                Raise(main.dgMovieList, "OnKeyDown", New KeyEventArgs(Keys.A))
+                Assert.Empty(visible())
             End Sub)
     End Sub
 
@@ -138,8 +157,16 @@ Public Class MainTests
                 settings.cbAutoBackup.Checked = True
                 settings.tbBackupFolder.Text = "/tmp/backups"
                 settings.btnSkin2.PerformClick()
+                ' Removing media ahead of the default keeps the same default.
+                settings.lbSettingsMenu.SelectedIndex = 2
+                settings.lbMedia.SelectedIndex = 0
+                Answers.Enqueue("Yes")
+                settings.KryptonButton8.PerformClick()
                 settings.btnAddMovie.PerformClick()
-                Assert.Equal({"1", "/tmp/backups", "1"}, {main.ReadFromSettingsDatabase("AutoBackup", "0"), main.ReadFromSettingsDatabase("BackupDir", ""), main.ReadFromSettingsDatabase("Skin", "0")})
+                Assert.Equal({"1", "/tmp/backups", "1", "BlueRay;Harddisk"}, {main.ReadFromSettingsDatabase("AutoBackup", "0"), main.ReadFromSettingsDatabase("BackupDir", ""), main.ReadFromSettingsDatabase("Skin", "0"), main.ReadFromSettingsDatabase("Media", "")})
+                Forms.Settings.Show()
+                Assert.Equal("Harddisk", Forms.Settings.lbMedia.SelectedItem)
+                Forms.Settings.Close()
             End Sub)
     End Sub
 

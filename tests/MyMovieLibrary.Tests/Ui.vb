@@ -2,8 +2,8 @@
 
 ''' <summary>
 ''' Runs the program's forms on one UI thread with a message loop, in a temporary HOME, and answers
-''' the message boxes they show: each is recorded by its caption and answered with the next
-''' button text queued in Answers (the first button when none is queued).
+''' the message boxes and file dialogs they show: each is recorded by its caption and answered with
+''' the next button text queued in Answers (the first button when none is queued).
 ''' </summary>
 Friend Module Ui
     Public ReadOnly Messages As New List(Of String)
@@ -48,7 +48,10 @@ Friend Module Ui
 
     Private Sub AnswerMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Tag Is Nothing Then
+            ' A file dialog is answered a second after it shows, as a user would: closing it waits for
+            ' its folder view's thumbnails, which need this thread.
+            If f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso f.Tag Is Nothing Then f.Tag = Date.Now
+            If (f.GetType().Name = "MessageBoxForm" AndAlso f.Tag Is Nothing OrElse TypeOf f.Tag Is Date AndAlso Date.Now > CDate(f.Tag).AddSeconds(1)) AndAlso f.Visible Then
                 f.Tag = "answered"
                 SyncLock Messages
                     Messages.Add(f.Text)
