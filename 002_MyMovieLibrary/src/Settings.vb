@@ -224,7 +224,8 @@ Public Class Settings
         Dim result As DialogResult = MessageBox.Show("Are you sure you want to remove the selected media?", "Remove?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If (result = DialogResult.Yes) Then
             ' Runs backwards for the same reason as the fileformat list. The default index follows
-            ' its media down past removed entries, and goes to the first when its own is removed last.
+            ' its media past removed entries; a removed default passes to the next entry, or to the
+            ' first when it was the last.
             For i = lbMedia.Items.Count - 1 To 0 Step -1
                 If lbMedia.GetSelected(i) = True Then
                     lbMedia.Items.RemoveAt(i)
