@@ -37,14 +37,14 @@ Public Class UpdateForm
         WriteDebugLog("DataPath: " & DataPath)
 
         If Application.ExecutablePath.Contains("Update2.exe") Then
-            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\Update.exe") Then
+            If My.Computer.FileSystem.FileExists(ProgramDir & "\Update.exe") Then
                 WriteDebugLog("Update.exe is old - replacing it..")
-                My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\Update.exe")
-                My.Computer.FileSystem.CopyFile(My.Application.Info.DirectoryPath & "\Update2.exe", My.Application.Info.DirectoryPath & "\Update.exe")
+                My.Computer.FileSystem.DeleteFile(ProgramDir & "\Update.exe")
+                My.Computer.FileSystem.CopyFile(ProgramDir & "\Update2.exe", ProgramDir & "\Update.exe")
             End If
-        ElseIf My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\Update2.exe") Then
+        ElseIf My.Computer.FileSystem.FileExists(ProgramDir & "\Update2.exe") Then
             WriteDebugLog("Update2.exe exsists - deleting it..")
-            My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\Update2.exe")
+            My.Computer.FileSystem.DeleteFile(ProgramDir & "\Update2.exe")
         End If
 
 
@@ -325,7 +325,7 @@ Public Class UpdateForm
             lbStatus.Text = "Update successfully completed!"
             Application.DoEvents()
             Threading.Thread.Sleep(2000)
-            Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "My Movie Library.exe"))
+            Process.Start(IO.Path.Combine(ProgramDir, "My Movie Library.exe"))
             Me.Close()
         Else
             lbStatus.Text = "Update failed!"
