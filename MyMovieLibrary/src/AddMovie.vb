@@ -37,7 +37,7 @@ Public Class AddMovie
         End If
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetInfo.Click
+    Private Sub btnGetInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetInfo.Click
 
         ' The list was filled in Results row order, so the selected index is the Results row, and
         ' column 0 holds the id.
@@ -93,7 +93,7 @@ Public Class AddMovie
     ''' <summary>
     ''' This saves the entry first, then closes the window.
     ''' </summary>
-    Private Sub btnAddMovie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddCloseMovie.Click
+    Private Sub btnAddCloseMovie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddCloseMovie.Click
         AddMoveToDatabase()
         Me.Close()
     End Sub
@@ -261,8 +261,8 @@ Public Class AddMovie
     ''' This downloads the page on the calling thread and keeps it in HTMLsource.
     ''' </summary>
     Public Sub LoadBrowserAndWait(ByVal URL As String)
-        Dim guiSurveyBrowser As New WebClient
-        HTMLsource = guiSurveyBrowser.DownloadString(URL)
+        Dim client As New WebClient
+        HTMLsource = client.DownloadString(URL)
     End Sub
 
     Private Sub ButtonSpecHeaderGroup2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSpecHeaderGroup2.Click
@@ -270,7 +270,7 @@ Public Class AddMovie
         NoCover = True
     End Sub
 
-    Private Sub btnChangeCover_ClickItem1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFromIMDB.Execute
+    Private Sub btnFromIMDB_Execute(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFromIMDB.Execute
         If tbIMDB.Text = "" Then
             MessageBox.Show("IMDB ID is blank", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             tbIMDB.Select()
@@ -292,7 +292,7 @@ Public Class AddMovie
         End If
     End Sub
 
-    Private Sub btnChangeCover_ClickItem2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Execute
+    Private Sub btnBrowse_Execute(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Execute
         OpenFileDialog1.Reset()
         OpenFileDialog1.ShowDialog()
         ' An empty cover path gets a default relative name, which the loop below makes unique.
@@ -334,7 +334,7 @@ Public Class AddMovie
     ''' <summary>
     ''' This adds the movie, then clears the form for the next entry while the window stays open.
     ''' </summary>
-    Private Sub btnAddMovie_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddMovie.Click
+    Private Sub btnAddMovie_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddMovie.Click
 
         AddMoveToDatabase()
 

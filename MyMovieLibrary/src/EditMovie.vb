@@ -9,7 +9,7 @@ Public Class EditMovie
     Public OldDesc As String
 
 #Region "Initialize The Form"
-    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub EditMovie_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim FS As FileStream
         Dim ParseText As String
 
@@ -145,7 +145,7 @@ Public Class EditMovie
 
 #Region "The different ways to change the covers of the movie."
 
-    Private Sub btnChangeCover_ClickItem1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFromIMDB.Execute
+    Private Sub btnFromIMDB_Execute(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFromIMDB.Execute
 
         If tbIMDB.Text = "" Then
             MessageBox.Show("IMDB ID is blank", "Error!", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -165,7 +165,7 @@ Public Class EditMovie
         End If
     End Sub
 
-    Private Sub btnChangeCover_ClickItem2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Execute
+    Private Sub btnBrowse_Execute(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Execute
         OpenFileDialog1.ShowDialog()
         ' A movie without a cover gets a default base name before the free-name search. This
         ' happens even if no file was picked.

@@ -31,10 +31,10 @@ Public Class Settings
         dgFilename.RowsDefaultCellStyle.SelectionBackColor = Main.SkinSelectionColor
 
         'enable changes in filename convert (must do this manualy, if not, it writes it wrong)
-        Dim filepath As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Main.DataPath & "\Library.mdb"
+        Dim connectString As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Main.DataPath & "\Library.mdb"
         ' The connection string has to be set before Fill, which reads FilenameConversion for the
         ' grid.
-        FilenameConversionTableAdapter.Connection.ConnectionString = filepath
+        FilenameConversionTableAdapter.Connection.ConnectionString = connectString
         Me.FilenameConversionTableAdapter.Fill(Me.LibraryDataSet.FilenameConversion)
 
         'Read settings

@@ -1,5 +1,5 @@
 Public Class UpdateMovies
-    Private Sub Update_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub UpdateMovies_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.BackColor = Main.SkinBackColor
         Me.dgListOfMovies.StateCommon.Background.Color1 = Main.SkinInactive1Color
         Me.GroupMoviesToUpdate.StateCommon.Back.Color1 = Main.SkinInactive1Color

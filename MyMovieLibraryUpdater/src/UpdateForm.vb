@@ -4,7 +4,7 @@ Public Class UpdateForm
     Public ProgramDir As String = My.Application.Info.DirectoryPath
     Public DataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\MyMovieLibrary"
     Public UpdateFailed = True
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub UpdateForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Not My.Computer.FileSystem.DirectoryExists(TempDir) Then
             My.Computer.FileSystem.CreateDirectory(TempDir)
         End If
@@ -102,8 +102,8 @@ Public Class UpdateForm
         WriteDebugLog("DBversion: " & CurrentDBversion)
 
         'get current build
-        Dim DbVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(ProgramDir & "\My Movie Library.exe")
-        Dim version As String = DbVersionInfo.FileVersion
+        Dim ProgramVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(ProgramDir & "\My Movie Library.exe")
+        Dim version As String = ProgramVersionInfo.FileVersion
         Dim CurrentVersion As Integer = version.Substring(4, 4)
         WriteDebugLog("CurrentVersion: " & CurrentVersion)
         WriteDebugLog("LatestBuild: " & LatestBuild)
@@ -302,8 +302,8 @@ Public Class UpdateForm
             Next
 
             'check if buildnr in program file is correct:
-            Dim DbVersionInfo3 As FileVersionInfo = FileVersionInfo.GetVersionInfo(ProgramDir & "\My Movie Library.exe")
-            Dim version3 As String = DbVersionInfo3.FileVersion
+            Dim ProgramVersionInfo3 As FileVersionInfo = FileVersionInfo.GetVersionInfo(ProgramDir & "\My Movie Library.exe")
+            Dim version3 As String = ProgramVersionInfo3.FileVersion
             version3 = version3.Substring(4, 4)
             If version3 = LatestBuild Then
                 WriteDebugLog("Buildnr in ProgramDir is ok")

@@ -1,7 +1,6 @@
 Imports Ionic.Zip
 Imports MRG.Controls.UI
 Partial Public Class Main
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     Sub ConnectToDB()
         ' The flag makes repeated calls cheap: the connection strings are set and the tables
@@ -25,7 +24,7 @@ Partial Public Class Main
             DBconnected = True
         End If
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'connect to db, set skin
         ConnectToDB()
         ChangeSkin(ReadFromSettingsDatabase("Skin", "0"))
@@ -106,7 +105,7 @@ Partial Public Class Main
         DecimalSeparator = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
     End Sub
 
-    Private Sub Form1_Exit(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
+    Private Sub Main_FormClosing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
         ' Layout and backup handling are skipped when ExitFast is set, on the fast exit to the updater.
         If ExitFast = False Then
             'set layout settings

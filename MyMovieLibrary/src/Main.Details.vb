@@ -4,7 +4,6 @@ Imports System.IO
 Imports System.Drawing.Imaging
 
 Partial Public Class Main
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     ''' <summary>
     ''' Fills the detail panel for the Movies row whose column 0 equals RowID. Columns are read by

@@ -1,5 +1,4 @@
 Partial Class Main
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     Friend WithEvents btnAddMovie As ComponentFactory.Krypton.Toolkit.KryptonButton
     Friend WithEvents KryptonManager1 As ComponentFactory.Krypton.Toolkit.KryptonManager

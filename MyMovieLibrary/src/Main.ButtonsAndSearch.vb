@@ -1,11 +1,10 @@
 Partial Public Class Main
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
-    Private Sub KryptonButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddMovie.Click
+    Private Sub btnAddMovie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddMovie.Click
         AddMovie.Show()
     End Sub
 
-    Private Sub KryptonButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim result As DialogResult
         result = MessageBox.Show("Are you sure you want to remove '" & dgMovieList.Rows(SelectedRow).Cells(1).Value & "' from the database?", "Remove?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If result = DialogResult.Yes Then
@@ -40,11 +39,11 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub KryptonButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditMovie.Click
+    Private Sub btnEditMovie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditMovie.Click
         EditMovie.Show()
     End Sub
 
-    Private Sub KryptonButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddFolder.Click
+    Private Sub btnAddFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddFolder.Click
         AddFolder.Show()
     End Sub
     Private Sub btnPlayMovie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlayMovie.Click
@@ -365,7 +364,7 @@ Partial Public Class Main
         btnRestore.Text = "Restore"
     End Sub
     
-    Private Sub Form1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Main_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Alt Then
             ' Holding Alt shows the letter of each shortcut on the buttons; SuppressKeyPress keeps
             ' the key from reaching the focused control.
@@ -424,7 +423,7 @@ Partial Public Class Main
         End If
 
     End Sub
-    Private Sub Form1_Keyup(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub Main_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         ' Releasing Alt restores the plain button labels.
         If Not e.Alt Then
             HideShortcuts()
@@ -499,7 +498,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub KryptonHeaderGroup2_Paint(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonHeaderGroup2.DoubleClick
+    Private Sub KryptonHeaderGroup2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles KryptonHeaderGroup2.DoubleClick
         If KryptonHeaderGroup2.Collapsed = False Then
             KryptonHeaderGroup2.StateCommon.HeaderPrimary.Back.Image = My.Resources.uparrow1
             KryptonHeaderGroup2.Collapsed = True

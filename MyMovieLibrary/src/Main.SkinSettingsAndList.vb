@@ -1,5 +1,4 @@
 Partial Public Class Main
-    Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     Public Sub ChangeSkin(ByVal SkinNumber As Integer)
         ' Only 0, 1 and 2 set a palette. Any other number keeps the current palette and colour
@@ -119,7 +118,7 @@ Partial Public Class Main
     ''' filtering. For any other key, or with no cell selected, SelectedRow keeps its last value and
     ''' is reselected if it is in range.
     ''' </summary>
-    Private Sub dgMovieList_KyePressDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgMovieList.KeyDown
+    Private Sub dgMovieList_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgMovieList.KeyDown
         Dim MovieIDInt As Integer
         Dim UpDown As String = ""
         If e.KeyCode = Keys.Down And Me.dgMovieList.SelectedCells.Count > 0 Then
