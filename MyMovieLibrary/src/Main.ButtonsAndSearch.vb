@@ -11,19 +11,19 @@ Partial Public Class Main
             Dim ID As Integer
             ID = dgMovieList.Rows(SelectedRow).Cells(0).Value
             Dim i As Integer = 0
-            Dim temp As Integer
+            Dim RowIndex As Integer
             ' Grid row order differs from dataset order once the grid is sorted or filtered, so
             ' the dataset row is found by matching the ID in column 0 rather than by SelectedRow.
             For i = 0 To Me.LibraryDataSet.Movies.Rows.Count - 1
                 If Me.LibraryDataSet.Movies.Rows(i).Item(0) = ID Then
-                    temp = i
+                    RowIndex = i
                 End If
             Next
             Dim movieRow As LibraryDataSet.MoviesRow
-            movieRow = CType(Me.LibraryDataSet.Movies.Rows(temp), LibraryDataSet.MoviesRow)
+            movieRow = CType(Me.LibraryDataSet.Movies.Rows(RowIndex), LibraryDataSet.MoviesRow)
             ' Column 9 is checked for DBNull first because the typed Filepath property throws on a
             ' null value.
-            If Not Me.LibraryDataSet.Movies.Rows(temp).IsNull(9) Then
+            If Not Me.LibraryDataSet.Movies.Rows(RowIndex).IsNull(9) Then
                 If My.Computer.FileSystem.FileExists(movieRow.Filepath) Then
                     Dim result1 As DialogResult
                     result1 = MessageBox.Show("Do you want to physically remove the file '" & movieRow.Filepath & "' from your harddrive?", "Remove the file?", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
@@ -55,20 +55,20 @@ Partial Public Class Main
             Dim ID As Integer
             ID = dgMovieList.Rows(SelectedRow).Cells(0).Value
             Dim i As Integer = 0
-            Dim temp As Integer
+            Dim RowIndex As Integer
             ' The row is located by ID for the same reason as in delete: grid and dataset order
             ' can differ.
             For i = 0 To Me.LibraryDataSet.Movies.Rows.Count - 1
                 If Me.LibraryDataSet.Movies.Rows(i).Item(0) = ID Then
-                    temp = i
+                    RowIndex = i
                 End If
             Next
             Dim movieRow As LibraryDataSet.MoviesRow
-            movieRow = CType(Me.LibraryDataSet.Movies.Rows(temp), LibraryDataSet.MoviesRow)
+            movieRow = CType(Me.LibraryDataSet.Movies.Rows(RowIndex), LibraryDataSet.MoviesRow)
             Dim timesPlayed As Integer
             ' Column 16 is tested for DBNull before TimesPlayed is read because the typed property
             ' throws on null; a first play counts as 1.
-            If Me.LibraryDataSet.Movies.Rows(temp).Item(16).Equals(DBNull.Value) Then
+            If Me.LibraryDataSet.Movies.Rows(RowIndex).Item(16).Equals(DBNull.Value) Then
                 timesPlayed = 1
             Else
                 timesPlayed = movieRow.TimesPlayed + 1
@@ -152,8 +152,8 @@ Partial Public Class Main
                 Next
                 ' The media choices come from settings as one semicolon-separated string, with
                 ' this default when the setting is absent.
-                Dim numbers As String = ReadFromSettingsDatabase("Media", "DVD;BlueRay;Harddisk")
-                cbSearchMedia.Items.AddRange(numbers.Split(";"))
+                Dim media As String = ReadFromSettingsDatabase("Media", "DVD;BlueRay;Harddisk")
+                cbSearchMedia.Items.AddRange(media.Split(";"))
 
                 tbSearchName.Select()
             Else

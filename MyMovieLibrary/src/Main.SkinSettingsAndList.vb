@@ -62,16 +62,16 @@ Partial Public Class Main
     ''' </summary>
     Public Function ReadFromSettingsDatabase(ByVal SettingsVariable As String, ByVal DeafaltValue As String)
         ConnectToDB()
-        Dim temp As Object = ""
+        Dim value As Object = ""
         Dim FoundVariable = False
         For i = 0 To Me.LibraryDataSet.Settings.Rows.Count - 1
             If Me.LibraryDataSet.Settings.Rows(i).Item(1) = SettingsVariable Then
                 FoundVariable = True
-                temp = Me.LibraryDataSet.Settings.Rows(i).Item(2)
+                value = Me.LibraryDataSet.Settings.Rows(i).Item(2)
             End If
         Next
         If FoundVariable = False Then
-            temp = DeafaltValue
+            value = DeafaltValue
             Dim row As LibraryDataSet.SettingsRow = Me.LibraryDataSet.Settings.NewSettingsRow
             row.SettingsVariable = SettingsVariable
             row.SettingsValue = DeafaltValue
@@ -79,7 +79,7 @@ Partial Public Class Main
             SettingsTableAdapter.Update(row)
             SettingsTableAdapter.Fill(Me.LibraryDataSet.Settings)
         End If
-        Return temp
+        Return value
     End Function
 
     Private Sub dgMovieList_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgMovieList.CellClick
